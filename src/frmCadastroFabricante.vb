@@ -151,6 +151,10 @@ Public Class frmCadastroFabricante
         End If
     End Sub
 
+    Private Sub frmCadastroFabricante_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.btExcluir.Visible = (usuario.login = "admin")
+    End Sub
+
     ''' <summary>
     ''' Resets the form to the defaults set in the designer, with both checkboxes checked.
     ''' </summary>

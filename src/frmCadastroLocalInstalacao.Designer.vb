@@ -30,7 +30,7 @@ Partial Class frmCadastroLocalInstalacao
         Me.txtCodigo = New System.Windows.Forms.TextBox
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtCodigoControle = New System.Windows.Forms.TextBox
-        Me.ToolStrip1 = New Apoio.UI.ToolStripEx
+        Me.ToolStrip1 = New Medicao.UI.ToolStripEx
         Me.btNovo = New System.Windows.Forms.ToolStripButton
         Me.btSalvar = New System.Windows.Forms.ToolStripButton
         Me.btExcluir = New System.Windows.Forms.ToolStripButton
@@ -240,7 +240,7 @@ Partial Class frmCadastroLocalInstalacao
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ToolStrip1 As Apoio.UI.ToolStripEx
+    Friend WithEvents ToolStrip1 As Medicao.UI.ToolStripEx
     Friend WithEvents btNovo As System.Windows.Forms.ToolStripButton
     Friend WithEvents btSalvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btExcluir As System.Windows.Forms.ToolStripButton

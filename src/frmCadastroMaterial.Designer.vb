@@ -32,7 +32,7 @@ Partial Class frmCadastroMaterial
         Me.txtCodigo = New System.Windows.Forms.TextBox()
         Me.txtDescricao = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.ToolStrip1 = New Medicao.ToolStripEx()
+        Me.ToolStrip1 = New Medicao.UI.ToolStripEx()
         Me.btSalvar = New System.Windows.Forms.ToolStripButton()
         Me.btExcluir = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
@@ -277,7 +277,7 @@ Partial Class frmCadastroMaterial
     Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
     Friend WithEvents txtDescricao As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents ToolStrip1 As Medicao.ToolStripEx
+    Friend WithEvents ToolStrip1 As Medicao.UI.ToolStripEx
     Friend WithEvents btSalvar As System.Windows.Forms.ToolStripButton
     Friend WithEvents btExcluir As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator

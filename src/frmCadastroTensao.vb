@@ -2,7 +2,7 @@ Imports ADODB
 Imports System.Windows.Forms
 Imports Modulos.classPrincipal
 Imports Modulos.classMySQL
-Imports Modulos.modPesquisa
+Imports Medicao.UI.modPesquisa
 
 Public Class frmCadastroTensao
 

@@ -892,7 +892,7 @@ Public Class modPesquisa
 
 #Region "Pesquisar Tipo de Fase"
     ''' <summary>
-    ''' `tipo_fase` has no database prefix, so it is read from the connection's current database.
+    ''' `tipo_fase` is read from the medição database, where frmCadastroTipoFase keeps it.
     ''' </summary>
     Public Shared Sub PesquisarTipoFase(ByRef pFormOrigem As Windows.Forms.Form, ByVal pMetodoOrigem As String, Optional ByVal pCriterioOpcional As String = "")
         Dim objForm = New Apoio.UI.frmPesquisaSimples
@@ -903,7 +903,7 @@ Public Class modPesquisa
         'Função que disparou a pesquisa e que receberá o resultado
         objForm.p2MetodoOrigem = pMetodoOrigem
         'Tabela na qual será feita a pesquisa
-        objForm.p3Tabela = "`tipo_fase`"
+        objForm.p3Tabela = Modulos.classPrincipal.strBD_Medicao & ".`tipo_fase`"
         'Condição extra caso seja necessária
         objForm.p4CriterioOpcional = pCriterioOpcional
         'Ordem padrão da lista

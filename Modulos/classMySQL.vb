@@ -1,0 +1,49 @@
+''' <summary>
+''' The program's one connection to the MySQL server, and the calls that run SQL on it.
+''' </summary>
+Public Class classMySQL
+
+    Public Shared dbConnection As ADODB.Connection
+
+    ''' <summary>
+    ''' Opens dbConnection on the server, with pBancoDados as its default database.
+    ''' </summary>
+    Public Shared Sub Conectar(ByVal pServidor As String, ByVal pPorta As String, ByVal pUsuario As String, ByVal pSenha As String, ByVal pBancoDados As String)
+        dbConnection = New ADODB.Connection
+        dbConnection.Open("Server=" & pServidor & ";Port=" & pPorta & ";User ID=" & pUsuario & ";Password=" & pSenha & ";Database=" & pBancoDados & ";CharSet=utf8mb4;ConvertZeroDateTime=true")
+    End Sub
+
+    ''' <summary>
+    ''' Runs a statement that returns no rows. pMostrarErro shows a failure to the user, and
+    ''' pRegistrarErro writes it to the trace. pLinhasAfetadas gets the count of rows changed.
+    ''' </summary>
+    Public Shared Function Executar(ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean, ByRef pLinhasAfetadas As Integer) As Boolean
+        Try
+            dbConnection.Execute(pSQL, pLinhasAfetadas)
+            Return True
+        Catch ex As Exception
+            Falha(ex, pSQL, pMostrarErro, pRegistrarErro)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Runs a query and opens its rows in rs.
+    ''' </summary>
+    Public Shared Function Consultar(ByVal pSQL As String, ByRef rs As ADODB.Recordset, Optional ByVal pMostrarErro As Boolean = True, Optional ByVal pRegistrarErro As Boolean = True) As Boolean
+        Try
+            If rs Is Nothing Then rs = New ADODB.Recordset
+            rs.Open(pSQL, dbConnection)
+            Return True
+        Catch ex As Exception
+            Falha(ex, pSQL, pMostrarErro, pRegistrarErro)
+            Return False
+        End Try
+    End Function
+
+    Private Shared Sub Falha(ByVal ex As Exception, ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean)
+        If pRegistrarErro Then Trace.WriteLine(ex.Message & " [" & pSQL & "]")
+        If pMostrarErro Then MsgBox("Erro ao acessar o banco de dados:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, classPrincipal.strTituloMensagem)
+    End Sub
+
+End Class
