@@ -113,4 +113,25 @@ Public Class classPrincipal
         Return "Por favor, preencha os campos:" & mensagem
     End Function
 
+    ''' <summary>
+    ''' The server's clock.
+    ''' </summary>
+    Public Shared Function GetDataHoraMySQL() As Date
+        Dim rs As New ADODB.Recordset
+        If classMySQL.Consultar("SELECT NOW() AS `agora`", rs) Then Return CDate(rs.Fields("agora").Value)
+        Return Now
+    End Function
+
+    ''' <summary>
+    ''' The value of pCampo in the first row of pTabela that meets pCriterio; pPadrao when there is
+    ''' none or it is NULL.
+    ''' </summary>
+    Public Shared Function GetValorCampoTabela(ByVal pCampo As String, ByVal pTabela As String, ByVal pCriterio As String, ByVal pPadrao As String, ByVal pMostrarErro As Boolean) As String
+        Dim rs As New ADODB.Recordset
+        If classMySQL.Consultar("SELECT " & pCampo & " FROM " & pTabela & " WHERE " & pCriterio & " LIMIT 1", rs, pMostrarErro) AndAlso rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields(0).Value) Then
+            Return rs.Fields(0).Value.ToString
+        End If
+        Return pPadrao
+    End Function
+
 End Class
