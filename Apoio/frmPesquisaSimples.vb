@@ -1,5 +1,3 @@
-Imports Modulos
-
 ''' <summary>
 ''' The search window that the registers open through modPesquisa: it lists p7 FROM p3, filtered
 ''' by p4 and by the user's text on a p8 column, and hands the chosen row's id back to

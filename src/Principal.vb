@@ -1,5 +1,3 @@
-Imports System.Configuration
-
 ''' <summary>
 ''' The start: reads the settings, connects to the server, loads the user and shows the main
 ''' window.
@@ -20,7 +18,7 @@ Public Module Principal
     ''' not there.
     ''' </summary>
     Public Function Iniciar() As Boolean
-        Dim cfg = ConfigurationManager.AppSettings
+        Dim cfg = Configuration.ConfigurationManager.AppSettings
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("pt-BR")
         classPrincipal.strBD_Medicao = cfg("BD_Medicao")
         classPrincipal.strBD_Almox = cfg("BD_Almox")

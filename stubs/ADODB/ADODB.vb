@@ -1,6 +1,5 @@
 ' Stand-in for Microsoft's ADODB COM library, which can't be had here: only the members that the
 ' program calls, handing the work on to MySqlConnector against the MySQL (MariaDB) server.
-Imports MySqlConnector
 
 Public Enum DataTypeEnum
     adVarChar = 200

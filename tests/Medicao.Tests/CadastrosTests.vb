@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class CadastrosTests
 
     Private Shared Sub Preencher(ByVal pForm As Form, ByVal pCampos As String)

@@ -1,7 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Reflection
-Imports System.Threading
-
 ''' <summary>
 ''' Runs the program's windows for the tests: one thread holds them all, the program starts once
 ''' as Sub Main starts it, and message boxes are answered as a user would.
