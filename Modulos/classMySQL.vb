@@ -4,13 +4,16 @@
 Public Class classMySQL
 
     Public Shared dbConnection As ADODB.Connection
+    ' The server the Oracle stand-in is reached on (see ConectarOracle).
+    Private Shared strConexao As String
 
     ''' <summary>
     ''' Opens dbConnection on the server, with pBancoDados as its default database.
     ''' </summary>
     Public Shared Sub Conectar(ByVal pServidor As String, ByVal pPorta As String, ByVal pUsuario As String, ByVal pSenha As String, ByVal pBancoDados As String)
         dbConnection = New ADODB.Connection
-        dbConnection.Open("Server=" & pServidor & ";Port=" & pPorta & ";User ID=" & pUsuario & ";Password=" & pSenha & ";Database=" & pBancoDados & ";CharSet=utf8mb4;ConvertZeroDateTime=true")
+        strConexao = "Server=" & pServidor & ";Port=" & pPorta & ";User ID=" & pUsuario & ";Password=" & pSenha & ";Database=" & pBancoDados & ";CharSet=utf8mb4;ConvertZeroDateTime=true"
+        dbConnection.Open(strConexao)
     End Sub
 
     ''' <summary>
@@ -44,6 +47,39 @@ Public Class classMySQL
     Private Shared Sub Falha(ByVal ex As Exception, ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean)
         If pRegistrarErro Then Trace.WriteLine(ex.Message & " [" & pSQL & "]")
         If pMostrarErro Then MsgBox("Erro ao acessar o banco de dados:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, classPrincipal.strTituloMensagem)
+    End Sub
+
+    Public Shared dbConnectionOracle As ADODB.Connection
+
+    ''' <summary>
+    ''' Opens dbConnectionOracle on the Oracle service through its ODBC driver.
+    ''' </summary>
+    Public Shared Function ConectarOracle(ByVal pDriver As String, ByVal pServico As String, ByVal pUsuario As String, ByVal pSenha As String) As Boolean
+        Try
+            dbConnectionOracle = New ADODB.Connection
+            dbConnectionOracle.Open("DRIVER={" & pDriver & "};DBQ=" & pServico & ";UID=" & pUsuario & ";PWD=" & pSenha, strConexao)
+            Return True
+        Catch ex As Exception
+            Falha(ex, pServico, True, True)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' As Consultar, on the Oracle connection.
+    ''' </summary>
+    Public Shared Function ConsultarOracle(ByVal pSQL As String, ByRef rs As ADODB.Recordset, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean) As Boolean
+        Try
+            rs.Open(pSQL, dbConnectionOracle)
+            Return True
+        Catch ex As Exception
+            Falha(ex, pSQL, pMostrarErro, pRegistrarErro)
+            Return False
+        End Try
+    End Function
+
+    Public Shared Sub DesconectarOracle()
+        If dbConnectionOracle IsNot Nothing Then dbConnectionOracle.Close()
     End Sub
 
 End Class

@@ -134,4 +134,74 @@ Public Class classPrincipal
         Return pPadrao
     End Function
 
+    ''' <summary>
+    ''' True when pTabela has a row that meets pCriterio.
+    ''' </summary>
+    Public Shared Function VerificaRegistroTabela(ByVal pCampos As String, ByVal pTabela As String, ByVal pCriterio As String) As Boolean
+        Dim rs As New ADODB.Recordset
+        Return classMySQL.Consultar("SELECT " & pCampos & " FROM " & pTabela & " WHERE " & pCriterio & " LIMIT 1", rs) AndAlso rs.RecordCount > 0
+    End Function
+
+    Private Shared Function ComandoConfig(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Command
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = pSQL}
+        For Each valor In pValores
+            cmd.Parameters.Append(cmd.CreateParameter("p", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, valor))
+        Next
+        Return cmd
+    End Function
+
+    ''' <summary>
+    ''' The value of the setting pNome (of the user and computer given, "" for everyone) in the
+    ''' table configuracoes; pPadrao when it is not there.
+    ''' </summary>
+    Public Shared Function GetConfig(ByVal pNome As String, ByVal pPadrao As String, ByVal pUsuario As String, ByVal pComputador As String) As String
+        Dim rs = ComandoConfig("SELECT `valor` FROM `configuracoes` WHERE `nome` = ? AND `usuario` = ? AND `computador` = ?", pNome, pUsuario, pComputador).Execute()
+        If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields(0).Value) Then Return rs.Fields(0).Value.ToString
+        Return pPadrao
+    End Function
+
+    ''' <summary>
+    ''' Writes the setting pNome in the table configuracoes: a new row, or the new value of the
+    ''' row already there for that user and computer.
+    ''' </summary>
+    Public Shared Sub SetConfig(ByVal pNome As String, ByVal pTipo As String, ByVal pValor As String, ByVal pValorPadrao As String, ByVal pDescricao As String, ByVal pNivel As Integer, ByVal pUsuario As String, ByVal pComputador As String)
+        ComandoConfig("INSERT INTO `configuracoes` (`nome`, `tipo`, `valor`, `valor_padrao`, `descricao`, `nivel`, `usuario`, `computador`) VALUES (?, ?, ?, ?, ?, ?, ?, ?) " &
+                      "ON DUPLICATE KEY UPDATE `valor` = VALUES(`valor`)", pNome, pTipo, pValor, pValorPadrao, pDescricao, pNivel, pUsuario, pComputador).Execute()
+    End Sub
+
+    ''' <summary>
+    ''' The name of the Oracle ODBC driver installed on this computer (Windows lists them in the
+    ''' registry, unixODBC in the odbcinst.ini of ODBCSYSINI or /etc); "" when there is none.
+    ''' </summary>
+    Public Shared Function GetOracleDriver(ByVal pMostrarErro As Boolean) As String
+        Dim drivers As New List(Of String)
+        Dim chave = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\ODBC\ODBCINST.INI\ODBC Drivers")
+        If chave IsNot Nothing Then drivers.AddRange(chave.GetValueNames())
+        Dim ini As String = IO.Path.Combine(If(Environment.GetEnvironmentVariable("ODBCSYSINI"), "/etc"), "odbcinst.ini")
+        If IO.File.Exists(ini) Then drivers.AddRange(From linha In IO.File.ReadAllLines(ini) Where linha.Trim.StartsWith("[") Select linha.Trim.Trim("["c, "]"c))
+        Dim driver As String = drivers.FirstOrDefault(Function(d) d.ToLower.Contains("oracle"))
+        If driver IsNot Nothing Then Return driver
+        If pMostrarErro Then MsgBox("Nenhum driver ODBC do Oracle instalado.", MsgBoxStyle.Exclamation, strTituloMensagem)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The folder of tnsnames.ora, as Oracle finds it: TNS_ADMIN, else ORACLE_HOME\network\admin;
+    ''' "" when neither is set.
+    ''' </summary>
+    Public Shared Function GetTNSNAMESORACaminho() As String
+        If Environment.GetEnvironmentVariable("TNS_ADMIN") <> "" Then Return Environment.GetEnvironmentVariable("TNS_ADMIN")
+        If Environment.GetEnvironmentVariable("ORACLE_HOME") <> "" Then Return IO.Path.Combine(Environment.GetEnvironmentVariable("ORACLE_HOME"), "network", "admin")
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The services that tnsnames.ora names (each entry starting a line: NAME = ...).
+    ''' </summary>
+    Public Function LoadTNSNames() As List(Of String)
+        Dim arquivo As String = IO.Path.Combine(GetTNSNAMESORACaminho(), "tnsnames.ora")
+        If Not IO.File.Exists(arquivo) Then Return New List(Of String)
+        Return (From m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(IO.File.ReadAllText(arquivo), "^([A-Za-z][\w.-]*)\s*=", Text.RegularExpressions.RegexOptions.Multiline) Select m.Groups(1).Value).ToList()
+    End Function
+
 End Class

@@ -8,3 +8,4 @@ if ! mysqladmin ping --silent 2>/dev/null; then
   for _ in $(seq 60); do mysqladmin ping --silent 2>/dev/null && break; sleep 1; done
 fi
 mysql < src/schema.sql
+mysql < stubs/SGD/sgd.sql

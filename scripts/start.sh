@@ -3,6 +3,8 @@
 # there is no display).
 set -e
 cd "$(dirname "$0")/.."
+# The SGD system's Oracle naming file and ODBC driver entry: its stand-in in stubs/SGD.
+export TNS_ADMIN="$PWD/stubs/SGD" ODBCSYSINI="$PWD/stubs/SGD"
 bash scripts/db.sh
 dotnet build src/MedicaoUI.vbproj -nologo -v q
 export MONO_IOMAP=all

@@ -2,6 +2,8 @@
 # Builds everything and runs the tests under Mono and Xvfb, against the local MariaDB.
 set -e
 cd "$(dirname "$0")/.."
+# The SGD system's Oracle naming file and ODBC driver entry: its stand-in in stubs/SGD.
+export TNS_ADMIN="$PWD/stubs/SGD" ODBCSYSINI="$PWD/stubs/SGD"
 bash scripts/db.sh
 dotnet build Medicao.sln -nologo -v q
 runner="$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"

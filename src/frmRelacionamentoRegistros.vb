@@ -157,7 +157,7 @@ Public Class frmRelacionamentoRegistros
                         If .RecordCount > 0 Then
                             ' This overload copies the ADODB recordset into a DataTable named
                             ' "TabelaOracle" inside the DataSet.
-                            dta.Fill(ds_Oracle, rs, "TabelaOracle")  '--> Aqui ele insere no Dataset
+                            ds_Oracle.Load(rs.ToDataTable().CreateDataReader(), LoadOption.OverwriteChanges, "TabelaOracle")  '--> Aqui ele insere no Dataset
                             Me.dgwOracle.DataSource = ds_Oracle '--> Seta a propriedade datasource do DataGridView
                             Me.dgwOracle.DataMember = "TabelaOracle"   '--> nome da tabela importada
                         End If
@@ -176,7 +176,7 @@ Public Class frmRelacionamentoRegistros
             With rsMySql
                 If .State = 1 Then
                     If .RecordCount > 0 Then
-                        dta.Fill(ds_MySql, rsMySql, "TabelaMySql")  '--> Aqui ele insere no Dataset
+                        ds_MySql.Load(rsMySql.ToDataTable().CreateDataReader(), LoadOption.OverwriteChanges, "TabelaMySql")  '--> Aqui ele insere no Dataset
                         Me.dgwMySql.DataSource = ds_MySql '--> Seta a propriedade datasource do DataGridView
                         Me.dgwMySql.DataMember = "TabelaMySql"   '--> nome da tabela importada
                     End If

@@ -66,3 +66,34 @@ CREATE TABLE IF NOT EXISTS `medicao`.`tipo_padrao_medicao` LIKE `medicao`.`fabri
 -- Catalogues of the company database
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`ramal_tensao_isolacao` LIKE `medicao`.`fabricante`;
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`tipo_posto` LIKE `medicao`.`fabricante`;
+
+-- frmRelacionamentoRegistros: the company, the settings and the pairs of tables linked to the
+-- SGD system (stubs/SGD), with the link column of each catalogue.
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`empresa` (`id_empresa` INT NOT NULL PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`empresa` ADD COLUMN IF NOT EXISTS `sigla` VARCHAR(20) NULL;
+INSERT IGNORE INTO `med_exemplo`.`empresa` (`id_empresa`, `sigla`) VALUES (1, 'EXEMPLO');
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`configuracoes` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `nome` VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `tipo` VARCHAR(20) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `valor` VARCHAR(255) NULL;
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `valor_padrao` VARCHAR(255) NULL;
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `descricao` VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `nivel` INT NOT NULL DEFAULT 0;
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `usuario` VARCHAR(30) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`configuracoes` ADD COLUMN IF NOT EXISTS `computador` VARCHAR(60) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`configuracoes` ADD UNIQUE KEY IF NOT EXISTS `nome_usuario_computador` (`nome`, `usuario`, `computador`);
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`importacao_tabelas_cabos` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `table_sgd` VARCHAR(60) NULL,
+  `column_sgd` VARCHAR(60) NULL,
+  `table_prodist` VARCHAR(60) NULL UNIQUE,
+  `column_prodist` VARCHAR(60) NULL,
+  `database_prodist` VARCHAR(60) NULL
+);
+INSERT IGNORE INTO `med_exemplo`.`importacao_tabelas_cabos` (`table_sgd`, `column_sgd`, `table_prodist`, `column_prodist`, `database_prodist`) VALUES
+  ('MATERIAL_CABO', 'NUMID', 'ramal_material', 'id_gis', 'medicao'),
+  ('FORMACAO_CABO', 'NUMID', 'ramal_formacao', 'id_gis', 'medicao'),
+  ('ISOLACAO_CABO', 'NUMID', 'ramal_isolacao', 'id_gis', 'medicao');
+ALTER TABLE `medicao`.`ramal_material` ADD COLUMN IF NOT EXISTS `id_gis` VARCHAR(20) NULL;
+ALTER TABLE `medicao`.`ramal_formacao` ADD COLUMN IF NOT EXISTS `id_gis` VARCHAR(20) NULL;
+ALTER TABLE `medicao`.`ramal_isolacao` ADD COLUMN IF NOT EXISTS `id_gis` VARCHAR(20) NULL;
