@@ -134,4 +134,14 @@ Public Class classPrincipal
         Return pPadrao
     End Function
 
+    ''' <summary>
+    ''' True when the server holds a database of that name.
+    ''' </summary>
+    Public Shared Function VerificaSeExisteDabaBase(ByVal pBancoDados As String) As Boolean
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
+        cmd.CommandText = "SELECT `SCHEMA_NAME` FROM `information_schema`.`SCHEMATA` WHERE `SCHEMA_NAME` = ?"
+        cmd.Parameters.Append(cmd.CreateParameter("bd", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 64, pBancoDados))
+        Return cmd.Execute().RecordCount > 0
+    End Function
+
 End Class

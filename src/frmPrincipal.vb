@@ -25,6 +25,7 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Material de Ramal", Function() New frmCadastroMaterial(bd))
         AdicionarItem(cadastros, "Potência", Function() New frmCadastroPotencia(bd))
         AdicionarItem(cadastros, "Proprietário", Function() New frmCadastroProprietario(bd))
+        AdicionarItem(cadastros, "Ramal", Function() New frmCadastroRamal(bd, classPrincipal.strBD_Almox, strBD_Vida, strBD_Fatd, Me))
         AdicionarItem(cadastros, "Tensão", Function() New frmCadastroTensao(bd))
         AdicionarItem(cadastros, "Tensão de Isolação", Function() New frmCadastroTensaoIsolacao())
         AdicionarItem(cadastros, "Tipo de Fase", Function() New frmCadastroTipoFase())

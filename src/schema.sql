@@ -66,3 +66,63 @@ CREATE TABLE IF NOT EXISTS `medicao`.`tipo_padrao_medicao` LIKE `medicao`.`fabri
 -- Catalogues of the company database
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`ramal_tensao_isolacao` LIKE `medicao`.`fabricante`;
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`tipo_posto` LIKE `medicao`.`fabricante`;
+
+-- frmCadastroRamal (service connection register) and PesquisarUC
+CREATE TABLE IF NOT EXISTS `almox`.`unidade` (
+  `id` VARCHAR(10) NOT NULL PRIMARY KEY,
+  `descricao` VARCHAR(60) NOT NULL DEFAULT ''
+);
+INSERT IGNORE INTO `almox`.`unidade` (`id`, `descricao`) VALUES ('M', 'METRO'), ('UN', 'UNIDADE');
+CREATE TABLE IF NOT EXISTS `almox`.`material` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `descricao` VARCHAR(100) NOT NULL DEFAULT '',
+  `unidade` VARCHAR(10) NOT NULL DEFAULT ''
+);
+CREATE TABLE IF NOT EXISTS `vida`.`material` (
+  `id` INT NOT NULL PRIMARY KEY,
+  `tipo_uc` VARCHAR(20) NULL, `tipo_uc_descricao` VARCHAR(100) NULL,
+  `tipo_bem` VARCHAR(20) NULL, `tipo_bem_descricao` VARCHAR(100) NULL,
+  `a2` VARCHAR(20) NULL, `a2_descricao` VARCHAR(100) NULL,
+  `a3` VARCHAR(20) NULL, `a3_descricao` VARCHAR(100) NULL,
+  `a4` VARCHAR(20) NULL, `a4_descricao` VARCHAR(100) NULL,
+  `a5` VARCHAR(20) NULL, `a5_descricao` VARCHAR(100) NULL,
+  `a6` VARCHAR(20) NULL, `a6_descricao` VARCHAR(100) NULL,
+  `uar` VARCHAR(20) NULL, `uar_descricao` VARCHAR(100) NULL,
+  `tipo_uc2` VARCHAR(20) NULL, `tipo_uc2_descricao` VARCHAR(100) NULL,
+  `tipo_uc3` VARCHAR(20) NULL, `tipo_uc3_descricao` VARCHAR(100) NULL
+);
+ALTER TABLE `medicao`.`ramal_formacao` ADD COLUMN IF NOT EXISTS `quantidade` DOUBLE NULL;
+CREATE TABLE IF NOT EXISTS `medicao`.`ramal` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `fase_a` TINYINT(1) NOT NULL DEFAULT 0,
+  `fase_b` TINYINT(1) NOT NULL DEFAULT 0,
+  `fase_c` TINYINT(1) NOT NULL DEFAULT 0,
+  `fase_n` TINYINT(1) NOT NULL DEFAULT 0,
+  `particular` TINYINT(1) NOT NULL DEFAULT 0,
+  `tipo_ligacao` CHAR(1) NOT NULL DEFAULT 'A',
+  `id_almox` INT NULL,
+  `descricao_almox` VARCHAR(100) NOT NULL DEFAULT '',
+  `comprimento` DOUBLE NULL,
+  `quantidade` DOUBLE NULL,
+  `unidade` VARCHAR(10) NULL,
+  `data_servico` DATE NULL,
+  `data_desativacao` DATE NULL,
+  `id_formacao` INT NULL,
+  `descricao_formacao` VARCHAR(100) NULL,
+  `quantidade_formacao` DOUBLE NULL,
+  `situacao` CHAR(1) NOT NULL DEFAULT 'N',
+  `ativo` TINYINT(1) NOT NULL DEFAULT 1,
+  `id_usuario` INT NULL,
+  `data_hora_usuario` DATETIME NULL
+);
+CREATE TABLE IF NOT EXISTS `fatd`.`uc` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `nome` VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `zlc` VARCHAR(20) NOT NULL DEFAULT '';
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `endereco` VARCHAR(150) NOT NULL DEFAULT '';
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `sequencia` INT NULL;
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `rota` INT NULL;
+ALTER TABLE `fatd`.`uc` ADD COLUMN IF NOT EXISTS `grupo` INT NULL;
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`uc` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `zlc` VARCHAR(20) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `nome` VARCHAR(100) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `id_ramal` INT NULL;
