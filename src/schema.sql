@@ -94,11 +94,11 @@ CREATE TABLE IF NOT EXISTS `vida`.`material` (
 ALTER TABLE `medicao`.`ramal_formacao` ADD COLUMN IF NOT EXISTS `quantidade` DOUBLE NULL;
 CREATE TABLE IF NOT EXISTS `medicao`.`ramal` (
   `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
-  `fase_a` TINYINT(1) NOT NULL DEFAULT 0,
-  `fase_b` TINYINT(1) NOT NULL DEFAULT 0,
-  `fase_c` TINYINT(1) NOT NULL DEFAULT 0,
-  `fase_n` TINYINT(1) NOT NULL DEFAULT 0,
-  `particular` TINYINT(1) NOT NULL DEFAULT 0,
+  `fase_a` TINYINT NOT NULL DEFAULT 0,
+  `fase_b` TINYINT NOT NULL DEFAULT 0,
+  `fase_c` TINYINT NOT NULL DEFAULT 0,
+  `fase_n` TINYINT NOT NULL DEFAULT 0,
+  `particular` TINYINT NOT NULL DEFAULT 0,
   `tipo_ligacao` CHAR(1) NOT NULL DEFAULT 'A',
   `id_almox` INT NULL,
   `descricao_almox` VARCHAR(100) NOT NULL DEFAULT '',
@@ -107,11 +107,11 @@ CREATE TABLE IF NOT EXISTS `medicao`.`ramal` (
   `unidade` VARCHAR(10) NULL,
   `data_servico` DATE NULL,
   `data_desativacao` DATE NULL,
-  `id_formacao` INT NULL,
-  `descricao_formacao` VARCHAR(100) NULL,
-  `quantidade_formacao` DOUBLE NULL,
+  `id_formacao` INT NOT NULL DEFAULT 0,
+  `descricao_formacao` VARCHAR(100) NOT NULL DEFAULT '',
+  `quantidade_formacao` DOUBLE NOT NULL DEFAULT 0,
   `situacao` CHAR(1) NOT NULL DEFAULT 'N',
-  `ativo` TINYINT(1) NOT NULL DEFAULT 1,
+  `ativo` TINYINT NOT NULL DEFAULT 1,
   `id_usuario` INT NULL,
   `data_hora_usuario` DATETIME NULL
 );
