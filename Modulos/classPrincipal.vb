@@ -134,4 +134,17 @@ Public Class classPrincipal
         Return pPadrao
     End Function
 
+    ''' <summary>
+    ''' The data of a report's header: its title, subtitle and third line, with the company's name
+    ''' from the company database's `empresa`.
+    ''' </summary>
+    Public Shared Function GetCabecalhoRelatorio(ByVal pTitulo As String, ByVal pSubtitulo As String, ByVal pComplemento As String) As ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
+        cmd.CommandText = "SELECT `nome` AS `empresa`, ? AS `titulo`, ? AS `subtitulo`, ? AS `complemento` FROM `empresa` ORDER BY `id_empresa` LIMIT 1"
+        For Each valor In {pTitulo, pSubtitulo, pComplemento}
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, valor))
+        Next
+        Return cmd.Execute()
+    End Function
+
 End Class

@@ -66,3 +66,61 @@ CREATE TABLE IF NOT EXISTS `medicao`.`tipo_padrao_medicao` LIKE `medicao`.`fabri
 -- Catalogues of the company database
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`ramal_tensao_isolacao` LIKE `medicao`.`fabricante`;
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`tipo_posto` LIKE `medicao`.`fabricante`;
+
+-- frmRelSaldoMedidor (meter balance report): the company for the report header, the consumer
+-- units, meters and service orders it reads, and its staging table.
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`empresa` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`empresa` ADD COLUMN IF NOT EXISTS `id_empresa` INT NULL;
+ALTER TABLE `med_exemplo`.`empresa` ADD COLUMN IF NOT EXISTS `sigla` VARCHAR(20) NOT NULL DEFAULT '';
+ALTER TABLE `med_exemplo`.`empresa` ADD COLUMN IF NOT EXISTS `nome` VARCHAR(100) NOT NULL DEFAULT '';
+INSERT INTO `med_exemplo`.`empresa` (`id_empresa`, `sigla`, `nome`) SELECT 1, 'EXE', 'Empresa Exemplo' FROM DUAL
+  WHERE NOT EXISTS (SELECT 1 FROM `med_exemplo`.`empresa` WHERE `id_empresa` = 1);
+UPDATE `med_exemplo`.`empresa` SET `nome` = 'Empresa Exemplo' WHERE `id_empresa` = 1 AND `nome` = '';
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`uc` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `id_medidor` INT NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `regiao` VARCHAR(50) NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `grupo` VARCHAR(20) NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `tipo_fase` VARCHAR(20) NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `tensao` VARCHAR(20) NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `situacao` VARCHAR(20) NULL;
+ALTER TABLE `med_exemplo`.`uc` ADD COLUMN IF NOT EXISTS `data_ligacao` DATE NULL;
+CREATE TABLE IF NOT EXISTS `medicao`.`medidor` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `numero` VARCHAR(30) NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `id_tipo_medidor` INT NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `descricao_tipo_medidor` VARCHAR(100) NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `id_tipo_fase` INT NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `descricao_tipo_fase` VARCHAR(100) NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `situacao` VARCHAR(1) NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `id_fabricante` INT NULL;
+ALTER TABLE `medicao`.`medidor` ADD COLUMN IF NOT EXISTS `descricao_fabricante` VARCHAR(100) NULL;
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`os` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `id_sub` INT NOT NULL DEFAULT 0;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `sequencia_os` INT NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `id_class_comercial` VARCHAR(20) NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `descr_class_comercial` VARCHAR(100) NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `nome` VARCHAR(100) NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `id_medidor` INT NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `medidor_numero` VARCHAR(30) NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `data_conclusao` DATE NULL;
+ALTER TABLE `med_exemplo`.`os` ADD COLUMN IF NOT EXISTS `data_cancelamento` DATE NULL;
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`os_conclusao` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
+ALTER TABLE `med_exemplo`.`os_conclusao` ADD COLUMN IF NOT EXISTS `id_sub` INT NOT NULL DEFAULT 0;
+ALTER TABLE `med_exemplo`.`os_conclusao` ADD COLUMN IF NOT EXISTS `id_medidor` INT NULL;
+ALTER TABLE `med_exemplo`.`os_conclusao` ADD COLUMN IF NOT EXISTS `medidor_numero` VARCHAR(30) NULL;
+CREATE TABLE IF NOT EXISTS `med_exemplo`.`temp_rel_medidor` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `sequencia_os` INT NULL,
+  `id_medidor` INT NULL,
+  `numero` VARCHAR(30) NULL,
+  `regiao` VARCHAR(50) NULL,
+  `grupo` VARCHAR(20) NULL,
+  `id_tipo_medidor` INT NULL,
+  `descricao_tipo_medidor` VARCHAR(100) NULL,
+  `situacao` VARCHAR(20) NULL,
+  `tipo_fase` VARCHAR(20) NULL,
+  `tensao` VARCHAR(20) NULL,
+  `id_fabricante` INT NULL,
+  `descricao_fabricante` VARCHAR(100) NULL,
+  `data_referencia` DATE NULL,
+  `quantidade` DOUBLE NULL
+);
