@@ -31,6 +31,8 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Tipo de Medidor", Function() New frmCadastroTipoMedidor())
         AdicionarItem(cadastros, "Tipo de Padrão de Medição", Function() New frmCadastroTipoPadraoMedicao())
         AdicionarItem(cadastros, "Tipo de Posto de Transformação", Function() New frmCadastroTipoPostoTransf())
+        Dim relatorios = AdicionarMenu("&Relatórios")
+        AdicionarItem(relatorios, "Saldo de Medidores", Function() New frmRelSaldoMedidor())
     End Sub
 
     Private Function AdicionarMenu(ByVal pTexto As String) As ToolStripMenuItem

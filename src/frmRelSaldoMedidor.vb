@@ -80,7 +80,7 @@ Public Class frmRelSaldoMedidor
         WHERE = "SELECT regiao,tipo_fase,grupo,tensao,uc.situacao, m.id_tipo_medidor, m.descricao_tipo_medidor, COUNT(*) AS quantidade"
         WHERE &= " FROM uc," & Modulos.classPrincipal.strBD_Medicao & ".medidor m"
         WHERE &= " WHERE data_ligacao<='" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "' AND id_medidor>0"
-        WHERE &= " AND uc.id=m.id"
+        WHERE &= " AND uc.id_medidor=m.id"
         WHERE &= " GROUP BY grupo,m.id_tipo_medidor,uc.tipo_fase,uc.tensao,uc.situacao"
 
         Dim rs As New ADODB.Recordset
