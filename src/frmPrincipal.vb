@@ -34,6 +34,8 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Tipo de Posto de Transformação", Function() New frmCadastroTipoPostoTransf())
         Dim ferramentas = AdicionarMenu("&Ferramentas")
         AdicionarItem(ferramentas, "Relacionamento de Registros", Function() New frmRelacionamentoRegistros())
+        Dim relatorios = AdicionarMenu("&Relatórios")
+        AdicionarItem(relatorios, "Saldo de Medidores", Function() New frmRelSaldoMedidor())
     End Sub
 
     Private Function AdicionarMenu(ByVal pTexto As String) As ToolStripMenuItem
