@@ -134,4 +134,15 @@ Public Class classPrincipal
         Return pPadrao
     End Function
 
+    ''' <summary>
+    ''' Writes a tracking row: what the logged-in user did, at the server's time.
+    ''' </summary>
+    Public Shared Sub GravaRastreamento(ByVal pDescricao As String)
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
+        cmd.CommandText = "INSERT INTO `nss`.`rastreamento` (`id_usuario`, `data_hora`, `descricao`) VALUES (?, NOW(), ?)"
+        cmd.Parameters.Append(cmd.CreateParameter("id_usuario", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 11, usuario.id))
+        cmd.Parameters.Append(cmd.CreateParameter("descricao", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, pDescricao))
+        cmd.Execute()
+    End Sub
+
 End Class

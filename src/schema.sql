@@ -66,3 +66,31 @@ CREATE TABLE IF NOT EXISTS `medicao`.`tipo_padrao_medicao` LIKE `medicao`.`fabri
 -- Catalogues of the company database
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`ramal_tensao_isolacao` LIKE `medicao`.`fabricante`;
 CREATE TABLE IF NOT EXISTS `med_exemplo`.`tipo_posto` LIKE `medicao`.`fabricante`;
+
+-- frmCadastroUsuarios: the users' last access, the menu profiles, the systems, the companies
+-- each user may open in each system, and the tracking of what each user did.
+ALTER TABLE `nss`.`usuarios` ADD COLUMN IF NOT EXISTS `ultimo_acesso` DATETIME NULL;
+CREATE TABLE IF NOT EXISTS `nss`.`permissao_menu` (
+  `id_permissao` INT NOT NULL PRIMARY KEY,
+  `descricao` VARCHAR(60) NOT NULL DEFAULT ''
+);
+INSERT IGNORE INTO `nss`.`permissao_menu` VALUES (1, 'Administrador'), (2, 'Operador'), (3, 'Consulta');
+CREATE TABLE IF NOT EXISTS `nss`.`sistemas` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `nome` VARCHAR(60) NOT NULL DEFAULT '',
+  `prefixo_tabelas` VARCHAR(10) NOT NULL UNIQUE
+);
+INSERT IGNORE INTO `nss`.`sistemas` (`nome`, `prefixo_tabelas`) VALUES ('Medição', 'med_');
+CREATE TABLE IF NOT EXISTS `nss`.`usuarios_empresas` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `id_usuario` INT NOT NULL,
+  `empresa` VARCHAR(60) NOT NULL,
+  `id_sistema` INT NOT NULL,
+  `id_permissao` TINYINT(1) NOT NULL DEFAULT 0
+);
+CREATE TABLE IF NOT EXISTS `nss`.`rastreamento` (
+  `id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY,
+  `id_usuario` INT NULL,
+  `data_hora` DATETIME NOT NULL,
+  `descricao` VARCHAR(255) NOT NULL DEFAULT ''
+);
