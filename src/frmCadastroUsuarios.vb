@@ -4,7 +4,7 @@ Public Class frmCadastroUsuarios
 
 #Region "Variáveis Privadas"
 
-    Private tabelaConfig As String = ("selteza")
+    Private tabelaConfig As String = ("nss")
 
 #End Region
 
