@@ -32,6 +32,7 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Tipo de Medidor", Function() New frmCadastroTipoMedidor())
         AdicionarItem(cadastros, "Tipo de Padrão de Medição", Function() New frmCadastroTipoPadraoMedicao())
         AdicionarItem(cadastros, "Tipo de Posto de Transformação", Function() New frmCadastroTipoPostoTransf())
+        AdicionarItem(cadastros, "Usuários", Function() New frmCadastroUsuarios())
         Dim ferramentas = AdicionarMenu("&Ferramentas")
         AdicionarItem(ferramentas, "Relacionamento de Registros", Function() New frmRelacionamentoRegistros())
         Dim relatorios = AdicionarMenu("&Relatórios")
