@@ -34,9 +34,13 @@ Public Class classMySQL
     ''' Runs a query and opens its rows in rs.
     ''' </summary>
     Public Shared Function Consultar(ByVal pSQL As String, ByRef rs As ADODB.Recordset, Optional ByVal pMostrarErro As Boolean = True, Optional ByVal pRegistrarErro As Boolean = True) As Boolean
+        Return Abrir(pSQL, rs, dbConnection, pMostrarErro, pRegistrarErro)
+    End Function
+
+    Private Shared Function Abrir(ByVal pSQL As String, ByRef rs As ADODB.Recordset, ByVal pConexao As ADODB.Connection, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean) As Boolean
         Try
             If rs Is Nothing Then rs = New ADODB.Recordset
-            rs.Open(pSQL, dbConnection)
+            rs.Open(pSQL, pConexao)
             Return True
         Catch ex As Exception
             Falha(ex, pSQL, pMostrarErro, pRegistrarErro)
@@ -69,13 +73,7 @@ Public Class classMySQL
     ''' As Consultar, on the Oracle connection.
     ''' </summary>
     Public Shared Function ConsultarOracle(ByVal pSQL As String, ByRef rs As ADODB.Recordset, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean) As Boolean
-        Try
-            rs.Open(pSQL, dbConnectionOracle)
-            Return True
-        Catch ex As Exception
-            Falha(ex, pSQL, pMostrarErro, pRegistrarErro)
-            Return False
-        End Try
+        Return Abrir(pSQL, rs, dbConnectionOracle, pMostrarErro, pRegistrarErro)
     End Function
 
     Public Shared Sub DesconectarOracle()
