@@ -1,6 +1,3 @@
-Imports CrystalDecisions.CrystalReports.Engine
-Imports CrystalDecisions.Windows.Forms
-
 ''' <summary>
 ''' The report window: shows the report set in cryRpt in its viewer.
 ''' </summary>

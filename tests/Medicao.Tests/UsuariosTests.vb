@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class UsuariosTests
 
     Private Shared ReadOnly sufixo As String = Now.ToString("HHmmssfff")
