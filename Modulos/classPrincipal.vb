@@ -134,4 +134,32 @@ Public Class classPrincipal
         Return pPadrao
     End Function
 
+    ''' <summary>
+    ''' The field's value as text; pPadrao when it is NULL.
+    ''' </summary>
+    Public Shared Function ValidarCampo(ByVal pCampo As ADODB.Field, ByVal pPadrao As String) As String
+        If IsDBNull(pCampo.Value) OrElse pCampo.Value Is Nothing Then Return pPadrao
+        Return pCampo.Value.ToString
+    End Function
+
+    ''' <summary>
+    ''' Writes an audit row with the record's whole content as it stands now: "O" before a change,
+    ''' "I" after an insert, "U" after an update.
+    ''' </summary>
+    Public Shared Sub SalvarAuditoria(ByVal pTabela As String, ByVal pId As Integer, ByVal pOperacao As String, ByVal pIdOrdemServico As Integer, ByVal pIdUc As Integer, ByVal pObservacao As String)
+        Dim rs As New ADODB.Recordset
+        Dim dados As New Text.StringBuilder
+        If classMySQL.Consultar("SELECT * FROM " & pTabela & " WHERE `id` = " & pId, rs) AndAlso rs.RecordCount > 0 Then
+            For i As Integer = 0 To rs.Fields.Count - 1
+                dados.Append(rs.Fields(i).Name & "=" & ValidarCampo(rs.Fields(i), "NULL") & vbCrLf)
+            Next
+        End If
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
+        cmd.CommandText = "INSERT INTO `" & strBD_Medicao & "`.`auditoria` (`tabela`, `id_registro`, `operacao`, `id_ordem_servico`, `id_uc`, `observacao`, `dados`, `id_usuario`, `data_hora`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, NOW())"
+        For Each valor As Object In New Object() {pTabela, pId, pOperacao, pIdOrdemServico, pIdUc, pObservacao, dados.ToString, usuario.id}
+            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 0, valor))
+        Next
+        cmd.Execute()
+    End Sub
+
 End Class

@@ -447,6 +447,7 @@ Public Class frmCadastroTransformador
     End Function
 
     Private Function NumeroSql(ByVal valor As String) As String
+        If valor = "" Then Return "0"
         If Regex.IsMatch(valor, "^-?[0-9]*\.?[0-9]*$") Then Return valor
         Return ""
     End Function

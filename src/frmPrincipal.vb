@@ -31,6 +31,7 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Tipo de Medidor", Function() New frmCadastroTipoMedidor())
         AdicionarItem(cadastros, "Tipo de Padrão de Medição", Function() New frmCadastroTipoPadraoMedicao())
         AdicionarItem(cadastros, "Tipo de Posto de Transformação", Function() New frmCadastroTipoPostoTransf())
+        AdicionarItem(cadastros, "Transformador", Function() New frmCadastroTransformador(0))
     End Sub
 
     Private Function AdicionarMenu(ByVal pTexto As String) As ToolStripMenuItem
