@@ -82,21 +82,21 @@ Partial Public Class frmCadastroMedidor
             strSQL = strSQL & "`descricao_tipo_grandeza_medida` = '" & SetStringMySql(txtDescricaoGrandezaMedida.Text, False) & "', "
         End If
         If Me.cbTipoPadraoMedicao.SelectedIndex > -1 Then
-            strSQL = strSQL & "`id_tipo_padrao_medicao` = " & Left(Me.cbTipoPadraoMedicao.SelectedItem.ToString, 5) & ", "
+            strSQL = strSQL & "`id_tipo_padrao_medicao` = " & Microsoft.VisualBasic.Left(Me.cbTipoPadraoMedicao.SelectedItem.ToString, 5) & ", "
             strSQL = strSQL & "`descricao_tipo_padrao_medicao` = '" & SetStringMySql(Mid(Me.cbTipoPadraoMedicao.SelectedItem.ToString, 9), False) & "', "
         Else
             strSQL = strSQL & "`id_tipo_padrao_medicao` = NULL, "
             strSQL = strSQL & "`descricao_tipo_padrao_medicao` = NULL, "
         End If
         If Me.cbFabricante.SelectedIndex > -1 Then
-            strSQL = strSQL & "`id_fabricante` = " & Left(Me.cbFabricante.SelectedItem.ToString, 5) & ", "
+            strSQL = strSQL & "`id_fabricante` = " & Microsoft.VisualBasic.Left(Me.cbFabricante.SelectedItem.ToString, 5) & ", "
             strSQL = strSQL & "`descricao_fabricante` = '" & SetStringMySql(Mid(Me.cbFabricante.SelectedItem.ToString, 9), False) & "', "
         Else
             strSQL = strSQL & "`id_fabricante` = NULL, "
             strSQL = strSQL & "`descricao_fabricante` = NULL, "
         End If
         If Me.cbDisjuntor.SelectedIndex > -1 Then
-            strSQL = strSQL & "`id_disjuntor` = " & Left(Me.cbDisjuntor.SelectedItem.ToString, 5) & ", "
+            strSQL = strSQL & "`id_disjuntor` = " & Microsoft.VisualBasic.Left(Me.cbDisjuntor.SelectedItem.ToString, 5) & ", "
             strSQL = strSQL & "`descricao_disjuntor` = '" & SetStringMySql(Mid(Me.cbDisjuntor.SelectedItem.ToString, 9), False) & "', "
         Else
             strSQL = strSQL & "`id_disjuntor` = NULL, "
@@ -117,11 +117,11 @@ Partial Public Class frmCadastroMedidor
             strSQL = strSQL & "`descricao_corrente` = '" & SetStringMySql(txtDescricaoBobinaCorrente.Text, False) & "', "
         End If
         If Me.cbSituacao.SelectedIndex > -1 Then
-            strSQL = strSQL & "`situacao` = '" & SetStringMySql(Left(Me.cbSituacao.SelectedItem.ToString, 1), False) & "', "
+            strSQL = strSQL & "`situacao` = '" & SetStringMySql(Microsoft.VisualBasic.Left(Me.cbSituacao.SelectedItem.ToString, 1), False) & "', "
         Else
             strSQL = strSQL & "`situacao` = NULL, "
         End If
-        strSQL = strSQL & "`tipo_medicao` = '" & SetStringMySql(Left(Me.txtDescricaoTipoMedicao.Text, 1), False) & "', "
+        strSQL = strSQL & "`tipo_medicao` = '" & SetStringMySql(Microsoft.VisualBasic.Left(Me.txtDescricaoTipoMedicao.Text, 1), False) & "', "
         strSQL = strSQL & "`const_kvarh` = " & SetDoubleMySql(Me.txtConstKvarh.Text) & ", "
         strSQL = strSQL & "`const_kvarh_fp` = " & SetDoubleMySql(Me.txtConstKvarh_fp.Text) & ", "
         strSQL = strSQL & "`const_kvarh_p` = " & SetDoubleMySql(Me.txtConstKvarh_p.Text) & ", "
@@ -155,6 +155,99 @@ Partial Public Class frmCadastroMedidor
             MsgBox("Ocorreu um erro ao gravar o medidor!", MsgBoxStyle.Critical)
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Fills the form with the meter pIdMedidor, every field that Salvar writes, and the group of the
+    ''' consumer unit linked to it (uc.id_medidor), if there is one.
+    ''' </summary>
+    Public Sub LocalizarMedidor(ByVal pIdMedidor As Integer)
+        Dim rs As New ADODB.Recordset
+        Dim combo = Sub(cb As ComboBox, texto As String) cb.SelectedIndex = If(texto = "", -1, cb.FindString(texto))
+        Dim data = Sub(dtp As DateTimePicker, campo As String)
+                       If IsDBNull(rs(campo).Value) Then Exit Sub
+                       dtp.Value = rs(campo).Value
+                       dtp.Checked = True
+                   End Sub
+
+        Limpar(False)
+
+        If Not (Consultar("SELECT * FROM `" & strBD_Medicao & "`.`medidor` WHERE `id` = " & pIdMedidor, rs, True, True) AndAlso rs.RecordCount > 0) Then Exit Sub
+
+        txtCodigoControle.Text = pIdMedidor
+        txtCodigo.Text = txtCodigoControle.Text
+        txtCodigoAlmox.Text = ValidarCampo(rs("id_almox"), "")
+        txtNumero.Text = ValidarCampo(rs("numero"), "")
+        txtModelo.Text = ValidarCampo(rs("modelo"), "")
+        data(dtpDataAquisicao, "data_aquisicao")
+        data(dtpDataInstalacao, "data_instalacao")
+        data(dtpDataFabricacao, "data_fabricacao")
+        data(dtpDataDesativacao, "data_desativacao")
+        chkFaseA.Checked = ValidarCampo(rs("fase_ligacao"), "").Contains("A")
+        chkFaseB.Checked = ValidarCampo(rs("fase_ligacao"), "").Contains("B")
+        chkFaseC.Checked = ValidarCampo(rs("fase_ligacao"), "").Contains("C")
+        chkFaseN.Checked = ValidarCampo(rs("fase_ligacao"), "").Contains("N")
+        nudDigitos.Value = ValidarCampo(rs("numero_digitos"), "0")
+        chkAtivo.Checked = rs("ativo").Value
+        txtCodigoTipoMedidorAlmox.Text = ValidarCampo(rs("id_tipo_medidor_almox"), "")
+        txtDescricaoTipoMedidorAlmox.Text = ValidarCampo(rs("descricao_tipo_medidor_almox"), "")
+        txtCodigoTipoMedidor.Text = ValidarCampo(rs("id_tipo_medidor"), "")
+        txtDescricaoTipoMedidor.Text = ValidarCampo(rs("descricao_tipo_medidor"), "")
+        txtCodigoTransformador.Text = ValidarCampo(rs("id_transformador"), "")
+        txtDescricaoTransformador.Text = ValidarCampo(rs("descricao_transformador"), "")
+        txtCodigoTipoFase.Text = ValidarCampo(rs("id_tipo_fase"), "")
+        txtDescricaoTipoFase.Text = ValidarCampo(rs("descricao_tipo_fase"), "")
+        txtDescricaoGrandezaMedida.Text = ValidarCampo(rs("descricao_tipo_grandeza_medida"), "")
+        combo(cbTipoPadraoMedicao, If(IsDBNull(rs("id_tipo_padrao_medicao").Value), "", Format(rs("id_tipo_padrao_medicao").Value, "00000")))
+        combo(cbFabricante, If(IsDBNull(rs("id_fabricante").Value), "", Format(rs("id_fabricante").Value, "00000")))
+        combo(cbDisjuntor, If(IsDBNull(rs("id_disjuntor").Value), "", Format(rs("id_disjuntor").Value, "00000")))
+        txtCodigoBobinaTensao.Text = ValidarCampo(rs("id_tensao"), "")
+        txtDescricaoBobinaTensao.Text = ValidarCampo(rs("descricao_tensao"), "")
+        txtCodigoBobinaCorrente.Text = ValidarCampo(rs("id_corrente"), "")
+        txtDescricaoBobinaCorrente.Text = ValidarCampo(rs("descricao_corrente"), "")
+        combo(cbSituacao, ValidarCampo(rs("situacao"), ""))
+        If ValidarCampo(rs("tipo_medicao"), "") = "N" Then
+            txtDescricaoTipoMedicao.Text = "NORMAL"
+        ElseIf ValidarCampo(rs("tipo_medicao"), "") = "E" Then
+            txtDescricaoTipoMedicao.Text = "ELETRÔNICA"
+        End If
+        txtConstKvarh.Text = ValidarCampo(rs("const_kvarh"), "0")
+        txtConstKvarh_fp.Text = ValidarCampo(rs("const_kvarh_fp"), "0")
+        txtConstKvarh_p.Text = ValidarCampo(rs("const_kvarh_p"), "0")
+        txtConstKw.Text = ValidarCampo(rs("const_kw"), "0")
+        txtConstKw_fp.Text = ValidarCampo(rs("const_kw_fp"), "0")
+        txtConstKw_p.Text = ValidarCampo(rs("const_kw_p"), "0")
+        txtConstKwh.Text = ValidarCampo(rs("const_kwh"), "0")
+        txtConstKwh_fp.Text = ValidarCampo(rs("const_kwh_fp"), "0")
+        txtConstKwh_p.Text = ValidarCampo(rs("const_kwh_p"), "0")
+        If ValidarCampo(rs("observacoes_rtf"), "") <> "" Then txtObservacoes.Rtf = rs("observacoes_rtf").Value
+        If Not IsDBNull(rs("data_hora_usuario").Value) Then
+            lbAlteracao.Text = "Última alteração: " & Format(rs("data_hora_usuario").Value, "dd/MM/yyyy") & ", às " & Format(rs("data_hora_usuario").Value, "HH:mm") & "hs"
+        End If
+
+        If Consultar("SELECT *, CONVERT(CONCAT(LEFT(`zlc`, 3), '.', MID(`zlc`, 4, 2), '.', RIGHT(`zlc`, 6)) USING utf8) AS `zlc_uc` FROM `uc` WHERE `id_medidor` = " & pIdMedidor, rs, True, True) AndAlso rs.RecordCount > 0 Then
+            txtCodigoUnidadeConsumidora.Text = ValidarCampo(rs("id"), "")
+            txtZonaLivroConta.Text = ValidarCampo(rs("zlc_uc"), "")
+            txtRota.Text = ValidarCampo(rs("rota"), "")
+            txtSequencia.Text = ValidarCampo(rs("sequencia"), "")
+            txtGrupo.Text = ValidarCampo(rs("grupo"), "")
+            txtClasse.Text = ValidarCampo(rs("classe"), "")
+            txtSubClasse.Text = ValidarCampo(rs("subclasse"), "")
+            txtNome.Text = ValidarCampo(rs("nome"), "")
+            txtEndereco.Text = ValidarCampo(rs("endereco"), "")
+            txtNumeroEndereco.Text = ValidarCampo(rs("numero"), "")
+            txtCep.Text = ValidarCampo(rs("cep"), "")
+            txtComplemento.Text = ValidarCampo(rs("complemento"), "")
+            txtBairro.Text = ValidarCampo(rs("bairro"), "")
+            txtDistrito.Text = ValidarCampo(rs("distrito"), "")
+            txtMunicipio.Text = ValidarCampo(rs("municipio"), "")
+            txtUf.Text = ValidarCampo(rs("uf"), "")
+            txtFaseUc.Text = ValidarCampo(rs("tipo_fase"), "")
+            txtSituacao.Text = ValidarCampo(rs("situacao"), "")
+        End If
+
+        txtCodigo.Select()
+        txtCodigo.SelectAll()
     End Sub
 
 #End Region

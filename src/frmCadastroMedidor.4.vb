@@ -32,6 +32,79 @@ Partial Public Class frmCadastroMedidor
         SomenteDouble(e.KeyChar, txtConstKwh_p, False)
     End Sub
 
+    Private Sub txtConstKw_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw.GotFocus
+        txtConstKw.SelectAll()
+    End Sub
+
+    Private Sub txtConstKw_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKw, False)
+    End Sub
+
+    Private Sub txtConstKw_fp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw_fp.GotFocus
+        txtConstKw_fp.SelectAll()
+    End Sub
+
+    Private Sub txtConstKw_fp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw_fp.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKw_fp, False)
+    End Sub
+
+    Private Sub txtConstKw_p_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw_p.GotFocus
+        txtConstKw_p.SelectAll()
+    End Sub
+
+    Private Sub txtConstKw_p_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw_p.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKw_p, False)
+    End Sub
+
+    Private Sub txtConstKvarh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh.GotFocus
+        txtConstKvarh.SelectAll()
+    End Sub
+
+    Private Sub txtConstKvarh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKvarh, False)
+    End Sub
+
+    Private Sub txtConstKvarh_fp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh_fp.GotFocus
+        txtConstKvarh_fp.SelectAll()
+    End Sub
+
+    Private Sub txtConstKvarh_fp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh_fp.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKvarh_fp, False)
+    End Sub
+
+    Private Sub txtConstKvarh_p_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh_p.GotFocus
+        txtConstKvarh_p.SelectAll()
+    End Sub
+
+    Private Sub txtConstKvarh_p_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh_p.KeyPress
+        SomenteDouble(e.KeyChar, txtConstKvarh_p, False)
+    End Sub
+
+    Private Sub txtNumero_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNumero.GotFocus
+        txtNumero.SelectAll()
+    End Sub
+
+    Private Sub txtCodigo_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.GotFocus
+        txtCodigo.SelectAll()
+    End Sub
+
+    Private Sub txtCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            If txtCodigo.Text <> "" Then
+                e.SuppressKeyPress = True
+                LocalizarMedidor(txtCodigo.Text)
+            End If
+        End If
+        If e.KeyCode = Keys.F3 Then
+            e.SuppressKeyPress = True
+            PesquisarMedidor(Me, "LocalizarMedidor", strBD_Medicao, "")
+        End If
+    End Sub
+
+    Private Sub txtCodigo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCodigo.KeyPress
+        SomenteInteger(e.KeyChar, txtCodigo, False)
+    End Sub
+
     Private Sub FillComboBox(ByRef pComboBox As ComboBox, pTabela As String)
         Dim strQuery As String = ""
         Dim rsQuery As ADODB.Recordset = New ADODB.Recordset
@@ -163,6 +236,25 @@ Partial Public Class frmCadastroMedidor
         frmCadastroTransformador.Show(Me)
     End Sub
 
+    ''' <summary>
+    ''' Puts the transformer pIdTransformador in the meter's transformer boxes; an unknown code
+    ''' leaves them empty.
+    ''' </summary>
+    Public Sub LocalizarTransformador(ByVal pIdTransformador As Integer)
+        Dim rs As New ADODB.Recordset
+
+        txtCodigoTransformador.Clear()
+        txtDescricaoTransformador.Clear()
+
+        If classMySQL.Consultar("SELECT `numero_serie`, `descricao_almox` FROM `" & strBD_Medicao & "`.`transformador` WHERE `id` = " & pIdTransformador, rs, True, True) AndAlso rs.RecordCount > 0 Then
+            txtCodigoTransformador.Text = pIdTransformador
+            txtDescricaoTransformador.Text = rs("numero_serie").Value & " - " & rs("descricao_almox").Value
+        End If
+
+        txtCodigoTransformador.Select()
+        txtCodigoTransformador.SelectAll()
+    End Sub
+
     Public Sub LocalizarTipoMedidorAlmox(ByVal pIdTipoMedidorAlmox As Integer)
         Dim strQuery As String = ""
 
@@ -276,7 +368,7 @@ Partial Public Class frmCadastroMedidor
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As System.EventArgs) Handles Button1.Click
-        FillComboBox(cbSituacao, "tipo_padrao_medicao")
+        FillComboBox(cbTipoPadraoMedicao, "tipo_padrao_medicao")
     End Sub
 
     Private Sub btNegrito_Click(sender As System.Object, e As System.EventArgs) Handles btNegrito.Click
@@ -326,9 +418,8 @@ Partial Public Class frmCadastroMedidor
 
     Private Sub cbFontSize_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbFontSize.SelectedIndexChanged
         On Error Resume Next
-        ' This skips -1 (nothing selected) and also the first list entry, so choosing that entry
-        ' never changes the font.
-        If (Me.cbFontSize.SelectedIndex > 0) Then
+        ' This skips -1 (nothing selected).
+        If (Me.cbFontSize.SelectedIndex > -1) Then
             ' SelectedItem is late-bound to the Single size. Keeping the family and style means
             ' only the size changes.
             Me.txtObservacoes.SelectionFont = New System.Drawing.Font(txtObservacoes.SelectionFont.FontFamily, Me.cbFontSize.SelectedItem, txtObservacoes.SelectionFont.Style)

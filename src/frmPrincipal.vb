@@ -23,6 +23,7 @@ Public Class frmPrincipal
         AdicionarItem(cadastros, "Isolação de Ramal", Function() New frmCadastroIsolacao(bd))
         AdicionarItem(cadastros, "Local de Instalação", Function() New frmCadastroLocalInstalacao(bd))
         AdicionarItem(cadastros, "Material de Ramal", Function() New frmCadastroMaterial(bd))
+        AdicionarItem(cadastros, "Medidor", Function() New frmCadastroMedidor(bd))
         AdicionarItem(cadastros, "Potência", Function() New frmCadastroPotencia(bd))
         AdicionarItem(cadastros, "Proprietário", Function() New frmCadastroProprietario(bd))
         AdicionarItem(cadastros, "Tensão", Function() New frmCadastroTensao(bd))
