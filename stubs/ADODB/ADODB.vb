@@ -35,12 +35,6 @@ Public Class Connection
         If Conexao IsNot Nothing Then Conexao.Close()
     End Sub
 
-    Public ReadOnly Property State As Integer
-        Get
-            Return If(Conexao IsNot Nothing AndAlso Conexao.State = ConnectionState.Open, 1, 0)
-        End Get
-    End Property
-
     Public Function Execute(ByVal pSql As String, Optional ByRef pRecordsAffected As Integer = 0) As Integer
         Using cmd As New MySqlCommand(pSql, Conexao)
             pRecordsAffected = cmd.ExecuteNonQuery()
