@@ -251,9 +251,9 @@ Public Class classPrincipal
     ''' "I" after an insert, "U" after an update.
     ''' </summary>
     Public Shared Sub SalvarAuditoria(ByVal pTabela As String, ByVal pId As Integer, ByVal pOperacao As String, ByVal pIdOrdemServico As Integer, ByVal pIdUc As Integer, ByVal pObservacao As String)
-        Dim rs As New ADODB.Recordset
+        Dim rs = ComandoConfig("SELECT * FROM " & pTabela & " WHERE `id` = ?", pId).Execute()
         Dim dados As New Text.StringBuilder
-        If classMySQL.Consultar("SELECT * FROM " & pTabela & " WHERE `id` = " & pId, rs) AndAlso rs.RecordCount > 0 Then
+        If rs.RecordCount > 0 Then
             For i As Integer = 0 To rs.Fields.Count - 1
                 dados.Append(rs.Fields(i).Name & "=" & ValidarCampo(rs.Fields(i), "NULL") & vbCrLf)
             Next

@@ -241,12 +241,14 @@ Partial Public Class frmCadastroMedidor
     ''' leaves them empty.
     ''' </summary>
     Public Sub LocalizarTransformador(ByVal pIdTransformador As Integer)
-        Dim rs As New ADODB.Recordset
+        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = "SELECT `numero_serie`, `descricao_almox` FROM `" & strBD_Medicao & "`.`transformador` WHERE `id` = ?"}
+        cmd.Parameters.Append(cmd.CreateParameter("id", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 11, pIdTransformador))
 
         txtCodigoTransformador.Clear()
         txtDescricaoTransformador.Clear()
 
-        If classMySQL.Consultar("SELECT `numero_serie`, `descricao_almox` FROM `" & strBD_Medicao & "`.`transformador` WHERE `id` = " & pIdTransformador, rs, True, True) AndAlso rs.RecordCount > 0 Then
+        Dim rs As ADODB.Recordset = cmd.Execute()
+        If rs.RecordCount > 0 Then
             txtCodigoTransformador.Text = pIdTransformador
             txtDescricaoTransformador.Text = rs("numero_serie").Value & " - " & rs("descricao_almox").Value
         End If
