@@ -70,6 +70,7 @@ Public Class frmCadastroCorrente
         ' MySQL treats backslash as an escape in string literals, so backslashes are doubled along
         ' with single quotes.
         strSql &= "`unidade` = '" & cbUnidade.SelectedItem.ToString.Replace("\", "\\").Replace("'", "''") & "', "
+        strSql &= "`ativo` = " & chkAtivo.Checked & ", "
         strSql &= "`id_usuario` = " & classPrincipal.usuario.id & ", "
         ' The local clock is written in the format a MySQL DATETIME accepts.
         strSql &= "`data_hora_usuario` = '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "' "

@@ -122,9 +122,10 @@ Partial Public Class frmCadastroMedidor
         AndAlso rsQuery.RecordCount > 0 Then
 
             While Not rsQuery.EOF
-                ' The id is padded to five digits. For example, id 42 with "Cobre" becomes "00042
-                ' - Cobre", while ids above 99999 keep all their digits.
-                pComboBox.Items.Add(Format(rsQuery.Fields("id").Value, "00000") + " - " + rsQuery.Fields("descricao").Value.ToString())
+                ' A numeric id is padded to five digits. For example, id 42 with "Cobre" becomes
+                ' "00042 - Cobre", while ids above 99999 keep all their digits; a letter id, as
+                ' situacao's "A", stays as it is.
+                pComboBox.Items.Add(If(IsNumeric(rsQuery.Fields("id").Value), Format(rsQuery.Fields("id").Value, "00000"), rsQuery.Fields("id").Value.ToString()) + " - " + rsQuery.Fields("descricao").Value.ToString())
                 rsQuery.MoveNext()
             End While
 

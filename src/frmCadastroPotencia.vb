@@ -60,6 +60,7 @@ Public Class frmCadastroPotencia
         SQL = SQL & "`potencia_minima` = " & SetDoubleMySql(txtPotenciaMinima.Text) & ", "
         SQL = SQL & "`potencia_maxima` = " & SetDoubleMySql(txtPotenciaMaxima.Text) & ", "
         SQL = SQL & "`unidade` = '" & Replace(Replace(cbUnidade.SelectedItem.ToString, "\", "\\"), "'", "''") & "', "
+        SQL = SQL & "`ativo` = " & chkAtivo.Checked & ", "
 
         'Informações de auditoria
         SQL = SQL & "`id_usuario` = " & usuario.id & ", "

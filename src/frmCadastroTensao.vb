@@ -92,6 +92,7 @@ Public Class frmCadastroTensao
         sSQL = sSQL & "`tensao_minima` = " & SetDoubleMySql(txtTensaoMinima.Text) & ", "
         sSQL = sSQL & "`tensao_maxima` = " & SetDoubleMySql(txtTensaoMaxima.Text) & ", "
         sSQL = sSQL & "`unidade` = '" & cbUnidade.SelectedItem.ToString & "', "
+        sSQL = sSQL & "`ativo` = " & chkAtivo.Checked & ", "
         sSQL = sSQL & "`id_usuario` = " & usuario.id & ", "
         ' The timestamp is written in the MySQL DATETIME literal layout, independent of the
         ' regional date format.

@@ -181,6 +181,8 @@ Public Class frmCadastroTransformador
                 cmbClasseTensao.SelectedIndex = cmbClasseTensao.FindString(Format(rst.Fields("id_classe_tensao").Value, "000"))
                 txtFaixaTensaoInicial.Text = Format(rst.Fields("classe_inicial").Value, "Standard")
                 txtFaixaTensaoFinal.Text = Format(rst.Fields("classe_final").Value, "Standard")
+                If Not IsDBNull(rst.Fields("data_fabricacao").Value) Then dtpDataFabricacao.Value = rst.Fields("data_fabricacao").Value
+                If Not IsDBNull(rst.Fields("data_compra").Value) Then dtpDataCompra.Value = rst.Fields("data_compra").Value
             End If
         End If
     End Sub

@@ -246,8 +246,9 @@ Public Class frmRelacionamentoRegistros
         Try
             With Me.dgwMySql
                 For intContador As Integer = 0 To .Rows.Count - 1
-                    ' Only rows whose link column is not empty produce an UPDATE.
-                    If Me.dgwMySql(Me.dgwMySql.Columns(strColunaMySql).Index, intContador).Value.ToString <> "" Then
+                    ' Rows whose link column is not empty, or was not empty when loaded (a cleared
+                    ' link), produce an UPDATE.
+                    If Me.dgwMySql(Me.dgwMySql.Columns(strColunaMySql).Index, intContador).Value.ToString <> "" OrElse CType(.Rows(intContador).DataBoundItem, DataRowView).Row(strColunaMySql, DataRowVersion.Original).ToString <> "" Then
                         Dim strValor As String = Me.dgwMySql(Me.dgwMySql.Columns(strColunaMySql).Index, intContador).Value.ToString
                         ' The MySQL table must have a column named "id". It is the key of every
                         ' UPDATE.

@@ -356,8 +356,10 @@ CREATE TABLE IF NOT EXISTS `medicao`.`auditoria` (
 );
 
 -- Situations (the meter register's refresh button) and the Almox meter types.
+-- Keyed by the letter that the meter's situacao keeps, as the designer's list gives it.
 CREATE TABLE IF NOT EXISTS `medicao`.`situacao` LIKE `medicao`.`fabricante`;
-INSERT IGNORE INTO `medicao`.`situacao` (`id`, `descricao`, `sigla`) VALUES (1, 'ALMOX', 'A'), (2, 'EM CURSO', 'V'), (3, 'IMOBILIZADO', 'I'), (4, 'REPARO', 'R'), (5, 'SUCATA', 'S');
+ALTER TABLE `medicao`.`situacao` MODIFY `id` CHAR(1) NOT NULL;
+INSERT IGNORE INTO `medicao`.`situacao` (`id`, `descricao`, `sigla`) VALUES ('A', 'Almox', 'A'), ('V', 'Em Curso', 'V'), ('I', 'Imobilizado', 'I'), ('R', 'Reparo', 'R'), ('S', 'Sucata', 'S');
 CREATE TABLE IF NOT EXISTS `medicao`.`tipo_medidor_almox` (`id` INT NOT NULL AUTO_INCREMENT PRIMARY KEY);
 ALTER TABLE `medicao`.`tipo_medidor_almox` ADD COLUMN IF NOT EXISTS `id_almox` INT NULL,
   ADD COLUMN IF NOT EXISTS `descricao_almox` VARCHAR(200) NULL, ADD COLUMN IF NOT EXISTS `numero` VARCHAR(30) NULL,

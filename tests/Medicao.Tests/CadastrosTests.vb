@@ -14,7 +14,8 @@ Public Class CadastrosTests
 
     ''' <summary>
     ''' Each catalogue register, from the main window: save a new record, find it by its code,
-    ''' change and save it again, find it through the search window, delete it, close with Esc.
+    ''' change it, untick Ativo and save it again, find it through the search window, delete it,
+    ''' close with Esc.
     ''' </summary>
     <Theory>
     <InlineData("Corrente", "medicao.corrente", "txtCorrenteMinima=2|txtCorrenteMaxima=5|cbUnidade=A", "2/5A", "txtCorrenteMaxima=6", "2/6A", True)>
@@ -53,9 +54,10 @@ Public Class CadastrosTests
                      Assert.Equal(pDescricao, txtDescricao.Text)
                      Preencher(f, pAlteracao)
                      Assert.Equal(pNova, txtDescricao.Text)
+                     Ctl(Of CheckBox)(f, "chkAtivo").Checked = False
                      Responder(Sub() Botao(f, "btSalvar").PerformClick())
                      Assert.Equal(linhas, Valor("SELECT COUNT(*) FROM " & pTabela))
-                     Assert.Equal(pNova, Valor("SELECT `descricao` FROM " & pTabela & " WHERE `id` = " & id))
+                     Assert.Equal(pNova & "|0", Valor("SELECT CONCAT_WS('|', `descricao`, `ativo`) FROM " & pTabela & " WHERE `id` = " & id))
 
                      ' Found through the search window, filtered by its description.
                      Botao(f, "btNovo").PerformClick()
@@ -68,6 +70,7 @@ Public Class CadastrosTests
                      pesquisa.Selecionar()
                      Assert.Equal(pNova, txtDescricao.Text)
                      Assert.Equal(id, CInt(txtCodigo.Text))
+                     Assert.False(Ctl(Of CheckBox)(f, "chkAtivo").Checked)
                      Assert.True(pesquisa.IsDisposed)
 
                      If pExclui Then

@@ -90,6 +90,8 @@ Public Class MedidorTests
                      Assert.Equal(-1, Ctl(Of ComboBox)(f, "cmbClasseTensao").FindString(Format(ts, "000")))
                      Assert.Equal("13,8KV " & n & " | 220V " & n, Ctl(Of TextBox)(f, "txtDescrTAP").Text)
                      Ctl(Of TextBox)(f, "txtReatancia").Text = "1,5"
+                     Ctl(Of DateTimePicker)(f, "dtpDataFabricacao").Value = #12/10/2020#
+                     Ctl(Of DateTimePicker)(f, "dtpDataCompra").Value = #6/5/2021#
                      For Each par In {({"txtCodigoAlmox", mat}), ({"txtCodigoFabric", fab}), ({"txtCodigoProprietario", pro})}
                          Ctl(Of TextBox)(f, CStr(par(0))).Text = CStr(par(1))
                          Tecla(Ctl(Of TextBox)(f, CStr(par(0))), Keys.Enter)
@@ -103,11 +105,17 @@ Public Class MedidorTests
                      Assert.Equal("M2", Valor("SELECT modelo FROM medicao.transformador WHERE id = " & id))
                      Assert.Equal(1L, Valor("SELECT COUNT(*) FROM medicao.transformador WHERE numero_serie = 'NS" & n & "'"))
 
+                     ' The dates come back on a search by code, and a save keeps them.
                      Botao(f, "btNovo").PerformClick()
+                     Ctl(Of DateTimePicker)(f, "dtpDataFabricacao").Value = Today
+                     Ctl(Of DateTimePicker)(f, "dtpDataCompra").Value = Today
                      Dim txtCodigo = Ctl(Of TextBox)(f, "txtCodigo")
                      txtCodigo.Text = CStr(id)
                      Tecla(txtCodigo, Keys.Enter)
                      Assert.Equal("M2", Ctl(Of TextBox)(f, "txtModelo").Text)
+                     Ctl(Of TextBox)(f, "txtModelo").Text = "M3"
+                     Responder(Sub() Botao(f, "btSalvar").PerformClick())
+                     Assert.Equal("M3|2020-12-10|2021-06-05", Valor("SELECT CONCAT_WS('|', modelo, data_fabricacao, data_compra) FROM medicao.transformador WHERE id = " & id))
                      Assert.Equal("1,50", Ctl(Of TextBox)(f, "txtReatancia").Text)
                      Assert.Equal("13,8KV " & n & " | 220V " & n, Ctl(Of TextBox)(f, "txtDescrTAP").Text)
 
@@ -150,8 +158,8 @@ Public Class MedidorTests
     End Sub
 
     ''' <summary>
-    ''' A new single meter is saved with the fields its Almox type fills, changed and saved again
-    ''' (with its audit rows), found by its code and through the search window, deleted by the
+    ''' A new single meter is saved with the fields its Almox type fills, changed (the situation
+    ''' from the refreshed list) and saved again (with its audit rows), found by its code and through the search window, deleted by the
     ''' admin and the window closed with Esc.
     ''' </summary>
     <Fact>
@@ -168,14 +176,16 @@ Public Class MedidorTests
                      Assert.Equal("A" & n & "|ABCN|6|A|E|1.5|2020-01-02|220V|KWH", Valor("SELECT CONCAT_WS('|', numero, fase_ligacao, numero_digitos, situacao, tipo_medicao, const_kwh, data_aquisicao, descricao_tensao, descricao_tipo_grandeza_medida) FROM medicao.medidor WHERE id = " & id))
 
                      Ctl(Of TextBox)(f, "txtModelo").Text = "MOD " & n
+                     Ctl(Of Button)(f, "btAtualizarComboSituacao").PerformClick()
+                     Escolher(Ctl(Of ComboBox)(f, "cbSituacao"), "R - Reparo")
                      Responder(Sub() Botao(f, "btSalvar").PerformClick())
-                     Assert.Equal("MOD " & n, Valor("SELECT modelo FROM medicao.medidor WHERE id = " & id))
+                     Assert.Equal("MOD " & n & "|R", Valor("SELECT CONCAT_WS('|', modelo, situacao) FROM medicao.medidor WHERE id = " & id))
                      Assert.Equal("IOU", Valor("SELECT GROUP_CONCAT(operacao ORDER BY id SEPARATOR '') FROM medicao.auditoria WHERE tabela = '`medicao`.medidor' AND id_registro = " & id))
                      Assert.Contains("modelo=MOD " & n, CStr(Valor("SELECT dados FROM medicao.auditoria WHERE operacao = 'U' AND id_registro = " & id)))
 
                      txtCodigo.Text = CStr(id)
                      Tecla(txtCodigo, Keys.Enter)
-                     Assert.Equal("A" & n & "|MOD " & n & "|A - Almox|1,5|True|True", Ctl(Of TextBox)(f, "txtNumero").Text & "|" & Ctl(Of TextBox)(f, "txtModelo").Text & "|" & Ctl(Of ComboBox)(f, "cbSituacao").Text & "|" & Ctl(Of TextBox)(f, "txtConstKwh").Text & "|" & Ctl(Of CheckBox)(f, "chkFaseC").Checked & "|" & Ctl(Of DateTimePicker)(f, "dtpDataAquisicao").Checked)
+                     Assert.Equal("A" & n & "|MOD " & n & "|R - Reparo|1,5|True|True", Ctl(Of TextBox)(f, "txtNumero").Text & "|" & Ctl(Of TextBox)(f, "txtModelo").Text & "|" & Ctl(Of ComboBox)(f, "cbSituacao").Text & "|" & Ctl(Of TextBox)(f, "txtConstKwh").Text & "|" & Ctl(Of CheckBox)(f, "chkFaseC").Checked & "|" & Ctl(Of DateTimePicker)(f, "dtpDataAquisicao").Checked)
 
                      Botao(f, "btPesquisar").PerformClick()
                      Selecionar(id)
@@ -277,7 +287,6 @@ Public Class MedidorTests
     <InlineData("btAtualizarComboFabricante", "cbFabricante", "fabricante")>
     <InlineData("btAtualizarComboDisjuntor", "cbDisjuntor", "disjuntor")>
     <InlineData("Button1", "cbTipoPadraoMedicao", "tipo_padrao_medicao")>
-    <InlineData("btAtualizarComboSituacao", "cbSituacao", "situacao")>
     Public Sub Medidor_atualiza_combos(ByVal pBotao As String, ByVal pCombo As String, ByVal pTabela As String)
         Executar(Sub()
                      Dim f = Abrir(Of Form)("Cadastros", "Medidor")

@@ -114,17 +114,22 @@ Public Class RelacionamentoTests
     End Sub
 
     ''' <summary>
-    ''' Limpa relacionamento empties the link in the grid; the table keeps it until Salvar.
+    ''' Limpa relacionamento empties the link in the grid; the table keeps it until Salvar, which
+    ''' writes the cleared link and leaves rows never linked as they were.
     ''' </summary>
     <Fact>
-    Public Sub Limpa_relacionamento_esvazia_o_link_da_grade()
+    Public Sub Limpa_relacionamento_esvazia_o_link_e_salvar_o_grava()
         Executar(Sub()
                      Dim id = NovoRamal("202")
+                     Dim semLink = NovoRamal(Nothing)
                      Dim f = Carregar()
                      Dim linhaMySql = Linha(Ctl(Of DataGridView)(f, "dgwMySql"), "id", id)
                      Ctl(Of Button)(f, "btnLimpaRelacionamento").PerformClick()
                      Assert.Equal("", linhaMySql.Cells("id_gis").Value)
                      Assert.Equal("202", Valor("SELECT id_gis FROM medicao.ramal_formacao WHERE id = " & id))
+                     Botao(f, "tsbSalvar").PerformClick()
+                     Assert.Equal("", Valor("SELECT id_gis FROM medicao.ramal_formacao WHERE id = " & id))
+                     Assert.Equal(DBNull.Value, Valor("SELECT id_gis FROM medicao.ramal_formacao WHERE id = " & semLink))
                  End Sub)
     End Sub
 
