@@ -86,7 +86,8 @@ Public Class classPrincipal
     End Function
 
     ''' <summary>
-    ''' Empties every text box, unticks every check box and unselects every combo box of the form.
+    ''' Empties every text box and list view, unticks every check box and every date picker that
+    ''' shows one, and unselects every combo box of the form.
     ''' </summary>
     Public Shared Sub LimparForm(ByVal pControle As Control)
         For Each ctrl As Control In pControle.Controls
@@ -96,6 +97,10 @@ Public Class classPrincipal
                 CType(ctrl, CheckBox).Checked = False
             ElseIf TypeOf ctrl Is ComboBox Then
                 CType(ctrl, ComboBox).SelectedIndex = -1
+            ElseIf TypeOf ctrl Is ListView Then
+                CType(ctrl, ListView).Items.Clear()
+            ElseIf TypeOf ctrl Is DateTimePicker AndAlso CType(ctrl, DateTimePicker).ShowCheckBox Then
+                CType(ctrl, DateTimePicker).Checked = False
             End If
             LimparForm(ctrl)
         Next

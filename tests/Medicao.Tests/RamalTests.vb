@@ -120,6 +120,7 @@ Public Class RamalTests
                      txt.Text = CStr(id)
                      Tecla(txt, Keys.Enter)
                      Assert.Equal("CABO RAMAL", Ctl(Of TextBox)(f, "txtDescricaoAlmox").Text)
+                     Assert.Equal(10, Ctl(Of ListView)(f, "lvClassificacao").Items.Count)
                      Assert.Equal("12,5", Ctl(Of TextBox)(f, "txtComprimento").Text)
                      Assert.Equal("M", Ctl(Of ComboBox)(f, "cmbUnidade").Text)
                      Assert.True(Ctl(Of CheckBox)(f, "chkFaseA").Checked)
@@ -204,12 +205,14 @@ Public Class RamalTests
                      Assert.Equal(Format(fm, "000") & " - DUPLEX", cmb.Text)
                      Assert.True(Ctl(Of RadioButton)(f, "rbSubterranea").Checked)
                      Assert.Equal(New Date(2020, 3, 15), dtp.Value.Date)
+                     Botao(f, "btNovo").PerformClick()
+                     Assert.False(dtp.Checked)
                  End Sub)
     End Sub
 
     ''' <summary>
-    ''' Ligação tab: a consumer unit found through its search is linked, listed again when the
-    ''' connection is found, and unlinked.
+    ''' Ligação tab: a consumer unit found through its search is linked, gone from the lists on
+    ''' Novo, listed again when the connection is found, and unlinked.
     ''' </summary>
     <Fact>
     Public Sub Liga_lista_e_desliga_unidade_consumidora()
@@ -225,11 +228,12 @@ Public Class RamalTests
                      Assert.Equal("RUA A, 10", Ctl(Of TextBox)(f, "txtEndereco").Text)
                      Ctl(Of Button)(f, "btAddUC").PerformClick()
                      Assert.Equal(id, Valor("SELECT id_ramal FROM med_exemplo.uc WHERE id = " & uc))
+                     Dim lv = Ctl(Of ListView)(f, "lvUC")
                      Botao(f, "btNovo").PerformClick()
+                     Assert.Equal(0, lv.Items.Count + Ctl(Of ListView)(f, "lvClassificacao").Items.Count)
                      Dim txt = Ctl(Of TextBox)(f, "txtCodigo")
                      txt.Text = CStr(id)
                      Tecla(txt, Keys.Enter)
-                     Dim lv = Ctl(Of ListView)(f, "lvUC")
                      Assert.Equal({Format(uc, "00000"), "12345678901", nome}, lv.Items.Cast(Of ListViewItem).Single().SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))
                      lv.Items(0).Selected = True
                      Ctl(Of Button)(f, "btDelUC").PerformClick()
