@@ -147,7 +147,10 @@ Public Class classPrincipal
         Return classMySQL.Consultar("SELECT " & pCampos & " FROM " & pTabela & " WHERE " & pCriterio & " LIMIT 1", rs) AndAlso rs.RecordCount > 0
     End Function
 
-    Private Shared Function ComandoConfig(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Command
+    ''' <summary>
+    ''' A command on dbConnection that binds each ? of pSQL, in order, to the values given.
+    ''' </summary>
+    Public Shared Function ComandoParametrizado(ByVal pSQL As String, ByVal ParamArray pValores() As Object) As ADODB.Command
         Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = pSQL}
         For Each valor In pValores
             cmd.Parameters.Append(cmd.CreateParameter("p", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, valor))
@@ -160,7 +163,7 @@ Public Class classPrincipal
     ''' table configuracoes; pPadrao when it is not there.
     ''' </summary>
     Public Shared Function GetConfig(ByVal pNome As String, ByVal pPadrao As String, ByVal pUsuario As String, ByVal pComputador As String) As String
-        Dim rs = ComandoConfig("SELECT `valor` FROM `configuracoes` WHERE `nome` = ? AND `usuario` = ? AND `computador` = ?", pNome, pUsuario, pComputador).Execute()
+        Dim rs = ComandoParametrizado("SELECT `valor` FROM `configuracoes` WHERE `nome` = ? AND `usuario` = ? AND `computador` = ?", pNome, pUsuario, pComputador).Execute()
         If rs.RecordCount > 0 AndAlso Not IsDBNull(rs.Fields(0).Value) Then Return rs.Fields(0).Value.ToString
         Return pPadrao
     End Function
@@ -170,7 +173,7 @@ Public Class classPrincipal
     ''' row already there for that user and computer.
     ''' </summary>
     Public Shared Sub SetConfig(ByVal pNome As String, ByVal pTipo As String, ByVal pValor As String, ByVal pValorPadrao As String, ByVal pDescricao As String, ByVal pNivel As Integer, ByVal pUsuario As String, ByVal pComputador As String)
-        ComandoConfig("INSERT INTO `configuracoes` (`nome`, `tipo`, `valor`, `valor_padrao`, `descricao`, `nivel`, `usuario`, `computador`) VALUES (?, ?, ?, ?, ?, ?, ?, ?) " &
+        ComandoParametrizado("INSERT INTO `configuracoes` (`nome`, `tipo`, `valor`, `valor_padrao`, `descricao`, `nivel`, `usuario`, `computador`) VALUES (?, ?, ?, ?, ?, ?, ?, ?) " &
                       "ON DUPLICATE KEY UPDATE `valor` = VALUES(`valor`)", pNome, pTipo, pValor, pValorPadrao, pDescricao, pNivel, pUsuario, pComputador).Execute()
     End Sub
 
@@ -213,10 +216,7 @@ Public Class classPrincipal
     ''' True when the server holds a database of that name.
     ''' </summary>
     Public Shared Function VerificaSeExisteDabaBase(ByVal pBancoDados As String) As Boolean
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
-        cmd.CommandText = "SELECT `SCHEMA_NAME` FROM `information_schema`.`SCHEMATA` WHERE `SCHEMA_NAME` = ?"
-        cmd.Parameters.Append(cmd.CreateParameter("bd", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 64, pBancoDados))
-        Return cmd.Execute().RecordCount > 0
+        Return ComandoParametrizado("SELECT `SCHEMA_NAME` FROM `information_schema`.`SCHEMATA` WHERE `SCHEMA_NAME` = ?", pBancoDados).Execute().RecordCount > 0
     End Function
 
     ''' <summary>
@@ -224,23 +224,14 @@ Public Class classPrincipal
     ''' from the company database's `empresa`.
     ''' </summary>
     Public Shared Function GetCabecalhoRelatorio(ByVal pTitulo As String, ByVal pSubtitulo As String, ByVal pComplemento As String) As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
-        cmd.CommandText = "SELECT `nome` AS `empresa`, ? AS `titulo`, ? AS `subtitulo`, ? AS `complemento` FROM `empresa` ORDER BY `id_empresa` LIMIT 1"
-        For Each valor In {pTitulo, pSubtitulo, pComplemento}
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, valor))
-        Next
-        Return cmd.Execute()
+        Return ComandoParametrizado("SELECT `nome` AS `empresa`, ? AS `titulo`, ? AS `subtitulo`, ? AS `complemento` FROM `empresa` ORDER BY `id_empresa` LIMIT 1", pTitulo, pSubtitulo, pComplemento).Execute()
     End Function
 
     ''' <summary>
     ''' Writes a tracking row: what the logged-in user did, at the server's time.
     ''' </summary>
     Public Shared Sub GravaRastreamento(ByVal pDescricao As String)
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
-        cmd.CommandText = "INSERT INTO `nss`.`rastreamento` (`id_usuario`, `data_hora`, `descricao`) VALUES (?, NOW(), ?)"
-        cmd.Parameters.Append(cmd.CreateParameter("id_usuario", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 11, usuario.id))
-        cmd.Parameters.Append(cmd.CreateParameter("descricao", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, pDescricao))
-        cmd.Execute()
+        ComandoParametrizado("INSERT INTO `nss`.`rastreamento` (`id_usuario`, `data_hora`, `descricao`) VALUES (?, NOW(), ?)", usuario.id, pDescricao).Execute()
     End Sub
 
     ''' <summary>
@@ -256,19 +247,15 @@ Public Class classPrincipal
     ''' "I" after an insert, "U" after an update.
     ''' </summary>
     Public Shared Sub SalvarAuditoria(ByVal pTabela As String, ByVal pId As Integer, ByVal pOperacao As String, ByVal pIdOrdemServico As Integer, ByVal pIdUc As Integer, ByVal pObservacao As String)
-        Dim rs = ComandoConfig("SELECT * FROM " & pTabela & " WHERE `id` = ?", pId).Execute()
+        Dim rs = ComandoParametrizado("SELECT * FROM " & pTabela & " WHERE `id` = ?", pId).Execute()
         Dim dados As New Text.StringBuilder
         If rs.RecordCount > 0 Then
             For i As Integer = 0 To rs.Fields.Count - 1
                 dados.Append(rs.Fields(i).Name & "=" & ValidarCampo(rs.Fields(i), "NULL") & vbCrLf)
             Next
         End If
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection}
-        cmd.CommandText = "INSERT INTO `" & strBD_Medicao & "`.`auditoria` (`tabela`, `id_registro`, `operacao`, `id_ordem_servico`, `id_uc`, `observacao`, `dados`, `id_usuario`, `data_hora`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, NOW())"
-        For Each valor As Object In New Object() {pTabela, pId, pOperacao, pIdOrdemServico, pIdUc, pObservacao, dados.ToString, usuario.id}
-            cmd.Parameters.Append(cmd.CreateParameter("", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 0, valor))
-        Next
-        cmd.Execute()
+        ComandoParametrizado("INSERT INTO `" & strBD_Medicao & "`.`auditoria` (`tabela`, `id_registro`, `operacao`, `id_ordem_servico`, `id_uc`, `observacao`, `dados`, `id_usuario`, `data_hora`) VALUES (?, ?, ?, ?, ?, ?, ?, ?, NOW())",
+                             pTabela, pId, pOperacao, pIdOrdemServico, pIdUc, pObservacao, dados.ToString, usuario.id).Execute()
     End Sub
 
 End Class

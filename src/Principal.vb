@@ -34,9 +34,7 @@ Public Module Principal
             MsgBox("Não foi possível conectar ao servidor:" & vbCrLf & ex.Message, MsgBoxStyle.Critical, classPrincipal.strTituloMensagem)
             Return False
         End Try
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = "SELECT `id`, `login` FROM `nss`.`usuarios` WHERE `login` = ?"}
-        cmd.Parameters.Append(cmd.CreateParameter("login", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 255, cfg("Login")))
-        Dim rs As ADODB.Recordset = cmd.Execute()
+        Dim rs = classPrincipal.ComandoParametrizado("SELECT `id`, `login` FROM `nss`.`usuarios` WHERE `login` = ?", cfg("Login")).Execute()
         If rs.RecordCount > 0 Then
             classPrincipal.usuario.id = rs.Fields("id").Value
             classPrincipal.usuario.login = rs.Fields("login").Value

@@ -162,9 +162,7 @@ Partial Public Class frmCadastroMedidor
     ''' consumer unit linked to it (uc.id_medidor), if there is one.
     ''' </summary>
     Public Sub LocalizarMedidor(ByVal pIdMedidor As Integer)
-        Dim rs As ADODB.Recordset
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = "SELECT * FROM `" & strBD_Medicao & "`.`medidor` WHERE `id` = ?"}
-        cmd.Parameters.Append(cmd.CreateParameter("id", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 11, pIdMedidor))
+        Dim rs As ADODB.Recordset = Nothing
         Dim combo = Sub(cb As ComboBox, texto As String) cb.SelectedIndex = If(texto = "", -1, cb.FindString(texto))
         Dim data = Sub(dtp As DateTimePicker, campo As String)
                        If IsDBNull(rs(campo).Value) Then Exit Sub
@@ -174,7 +172,7 @@ Partial Public Class frmCadastroMedidor
 
         Limpar(False)
 
-        rs = cmd.Execute()
+        rs = ComandoParametrizado("SELECT * FROM `" & strBD_Medicao & "`.`medidor` WHERE `id` = ?", pIdMedidor).Execute()
         If rs.RecordCount = 0 Then Exit Sub
 
         txtCodigoControle.Text = pIdMedidor
@@ -228,8 +226,7 @@ Partial Public Class frmCadastroMedidor
             lbAlteracao.Text = "Última alteração: " & Format(rs("data_hora_usuario").Value, "dd/MM/yyyy") & ", às " & Format(rs("data_hora_usuario").Value, "HH:mm") & "hs"
         End If
 
-        cmd.CommandText = "SELECT *, CONVERT(CONCAT(LEFT(`zlc`, 3), '.', MID(`zlc`, 4, 2), '.', RIGHT(`zlc`, 6)) USING utf8) AS `zlc_uc` FROM `uc` WHERE `id_medidor` = ?"
-        rs = cmd.Execute()
+        rs = ComandoParametrizado("SELECT *, CONVERT(CONCAT(LEFT(`zlc`, 3), '.', MID(`zlc`, 4, 2), '.', RIGHT(`zlc`, 6)) USING utf8) AS `zlc_uc` FROM `uc` WHERE `id_medidor` = ?", pIdMedidor).Execute()
         If rs.RecordCount > 0 Then
             txtCodigoUnidadeConsumidora.Text = ValidarCampo(rs("id"), "")
             txtZonaLivroConta.Text = ValidarCampo(rs("zlc_uc"), "")

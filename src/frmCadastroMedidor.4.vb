@@ -242,13 +242,10 @@ Partial Public Class frmCadastroMedidor
     ''' leaves them empty.
     ''' </summary>
     Public Sub LocalizarTransformador(ByVal pIdTransformador As Integer)
-        Dim cmd As New ADODB.Command With {.ActiveConnection = classMySQL.dbConnection, .CommandText = "SELECT `numero_serie`, `descricao_almox` FROM `" & strBD_Medicao & "`.`transformador` WHERE `id` = ?"}
-        cmd.Parameters.Append(cmd.CreateParameter("id", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, 11, pIdTransformador))
-
         txtCodigoTransformador.Clear()
         txtDescricaoTransformador.Clear()
 
-        Dim rs As ADODB.Recordset = cmd.Execute()
+        Dim rs = ComandoParametrizado("SELECT `numero_serie`, `descricao_almox` FROM `" & strBD_Medicao & "`.`transformador` WHERE `id` = ?", pIdTransformador).Execute()
         If rs.RecordCount > 0 Then
             txtCodigoTransformador.Text = pIdTransformador
             txtDescricaoTransformador.Text = rs("numero_serie").Value & " - " & rs("descricao_almox").Value
