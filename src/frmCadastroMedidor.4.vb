@@ -32,52 +32,12 @@ Partial Public Class frmCadastroMedidor
         SomenteDouble(e.KeyChar, txtConstKwh_p, False)
     End Sub
 
-    Private Sub txtConstKw_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw.GotFocus
-        txtConstKw.SelectAll()
+    Private Sub Constantes_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw.GotFocus, txtConstKw_fp.GotFocus, txtConstKw_p.GotFocus, txtConstKvarh.GotFocus, txtConstKvarh_fp.GotFocus, txtConstKvarh_p.GotFocus
+        CType(sender, TextBox).SelectAll()
     End Sub
 
-    Private Sub txtConstKw_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKw, False)
-    End Sub
-
-    Private Sub txtConstKw_fp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw_fp.GotFocus
-        txtConstKw_fp.SelectAll()
-    End Sub
-
-    Private Sub txtConstKw_fp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw_fp.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKw_fp, False)
-    End Sub
-
-    Private Sub txtConstKw_p_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKw_p.GotFocus
-        txtConstKw_p.SelectAll()
-    End Sub
-
-    Private Sub txtConstKw_p_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw_p.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKw_p, False)
-    End Sub
-
-    Private Sub txtConstKvarh_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh.GotFocus
-        txtConstKvarh.SelectAll()
-    End Sub
-
-    Private Sub txtConstKvarh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKvarh, False)
-    End Sub
-
-    Private Sub txtConstKvarh_fp_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh_fp.GotFocus
-        txtConstKvarh_fp.SelectAll()
-    End Sub
-
-    Private Sub txtConstKvarh_fp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh_fp.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKvarh_fp, False)
-    End Sub
-
-    Private Sub txtConstKvarh_p_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtConstKvarh_p.GotFocus
-        txtConstKvarh_p.SelectAll()
-    End Sub
-
-    Private Sub txtConstKvarh_p_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKvarh_p.KeyPress
-        SomenteDouble(e.KeyChar, txtConstKvarh_p, False)
+    Private Sub Constantes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtConstKw.KeyPress, txtConstKw_fp.KeyPress, txtConstKw_p.KeyPress, txtConstKvarh.KeyPress, txtConstKvarh_fp.KeyPress, txtConstKvarh_p.KeyPress
+        SomenteDouble(e.KeyChar, CType(sender, TextBox), False)
     End Sub
 
     Private Sub txtNumero_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNumero.GotFocus
