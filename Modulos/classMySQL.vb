@@ -19,10 +19,15 @@ Public Class classMySQL
     ''' <summary>
     ''' Runs a statement that returns no rows. pMostrarErro shows a failure to the user, and
     ''' pRegistrarErro writes it to the trace. pLinhasAfetadas gets the count of rows changed.
+    ''' pValores, if given, are bound in order to the statement's ? marks.
     ''' </summary>
-    Public Shared Function Executar(ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean, ByRef pLinhasAfetadas As Integer) As Boolean
+    Public Shared Function Executar(ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean, ByRef pLinhasAfetadas As Integer, ByVal ParamArray pValores() As Object) As Boolean
         Try
-            dbConnection.Execute(pSQL, pLinhasAfetadas)
+            If pValores.Length > 0 Then
+                classPrincipal.ComandoParametrizado(pSQL, pValores).Execute()
+            Else
+                dbConnection.Execute(pSQL, pLinhasAfetadas)
+            End If
             Return True
         Catch ex As Exception
             Falha(ex, pSQL, pMostrarErro, pRegistrarErro)

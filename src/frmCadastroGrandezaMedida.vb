@@ -126,6 +126,7 @@ Public Class frmCadastroGrandezaMedida
         txtCodigoControle.Clear()
         txtCodigo.Clear()
         chkAtivo.Checked = True
+        chk_Croqui.Checked = True
 
         ' Outras informações
         txtDescricao.Clear()

@@ -54,7 +54,7 @@ Partial Public Class frmCadastroMedidor
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
         With Me
             If .txtCodigoAlmox.Text = "" Then
-                MessageBox.Show("Por favor, digite o código do medidor no Almox!", "Cadastro de Medidores", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
+                MessageBox.Show("Por favor, digite o código do medidor no Almox!", "Cadastro de Medidores", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 .txtCodigoAlmox.Select()
                 Exit Sub
             ElseIf .txtNumero.Text = "" Then
@@ -69,26 +69,26 @@ Partial Public Class frmCadastroMedidor
                 If .txtCodigoUnidadeConsumidora.Text <> "" Then
                     ' A meter linked to a consumer unit must keep a situation whose text starts
                     ' with "I", and an unlinked meter must not have one. Either mismatch stops the
-                    ' save before anything is written. An item must be selected in cbSituacao,
-                    ' because SelectedItem is read directly.
-                    If Microsoft.VisualBasic.Left(.cbSituacao.SelectedItem.ToString, 1) <> "I" Then
+                    ' save before anything is written. With no item selected, cbSituacao's Text is
+                    ' empty, which is not "I".
+                    If Microsoft.VisualBasic.Left(.cbSituacao.Text, 1) <> "I" Then
                         MsgBox("Este medidor esta vinculado a uma unidade consumidora, e não pode ser modificado a situação." & vbCrLf & "Por favor faça o procedimento correto por ordens de serviços no atendimento comercial.", MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
                         Exit Sub
                     End If
                 Else
-                    If Microsoft.VisualBasic.Left(.cbSituacao.SelectedItem.ToString, 1) = "I" Then
+                    If Microsoft.VisualBasic.Left(.cbSituacao.Text, 1) = "I" Then
                         MsgBox("Este medidor não esta vinculado a nenhuma unidade consumidora, e não pode ser modificado a situação para imobilizado." & vbCrLf & "Por favor faça o procedimento correto por ordens de serviços no atendimento comercial.", MsgBoxStyle.Exclamation, classPrincipal.strTituloMensagem)
                         Exit Sub
                     End If
                 End If
 
                 If cadastroIndividual Then
-                    Call .Salvar(txtNumero.Text)
-                    MsgBox("Medidor gravado com sucesso!", MsgBoxStyle.Information)
+                    If .Salvar(txtNumero.Text) Then MsgBox("Medidor gravado com sucesso!", MsgBoxStyle.Information)
                 Else
                     ' The count is inclusive. For example, 5 to 12 gives 12 - 5 + 1 = 8 meters.
                     If MessageBox.Show("Tem certeza de que deseja adicionar " & numeroMedidorFinal - numeroMedidorInicial + 1 & " medidores?", "Cadastro de Medidores", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Dim frmIndicador As New Apoio.UI.frmIndicadorProgresso()
+                        Dim gravouTodos As Boolean = True
 
                         frmIndicador.Show(Me)
                         frmIndicador.SetText("Cadastrando medidores...")
@@ -100,24 +100,26 @@ Partial Public Class frmCadastroMedidor
                         ' The loop bounds are converted with CInt, so range numbers above
                         ' Integer.MaxValue raise OverflowException before anything is saved. If
                         ' the final number is below the initial one, the loop runs zero times.
+                        Me.Enabled = False
                         For i As Integer = CInt(numeroMedidorInicial) To CInt(numeroMedidorFinal) Step 1
                             frmIndicador.SetTextLabel1((i - numeroMedidorInicial + 1) & " de " & (numeroMedidorFinal - numeroMedidorInicial + 1))
                             frmIndicador.SetTextLabel2(numeroMedidorPrefixo & Format(i, New String("0"c, CInt(numeroDigitosFormat))))
                             ' Each number is built the same way as the summary in btNovo_Click.
                             ' For example, prefix "M", i = 7 and 4 digits give "M0007".
-                            Call Me.Salvar(numeroMedidorPrefixo & Format(i, New String("0"c, CInt(numeroDigitosFormat))))
+                            If Not Me.Salvar(numeroMedidorPrefixo & Format(i, New String("0"c, CInt(numeroDigitosFormat)))) Then gravouTodos = False
                             txtCodigoControle.Clear()
 
-                            ' DoEvents lets the progress form repaint between saves. It also
-                            ' processes any other pending input on this form while the loop runs.
+                            ' DoEvents lets the progress form repaint between saves. This form is
+                            ' disabled meanwhile, so its keys and buttons do nothing until the loop ends.
                             Application.DoEvents()
 
                             frmIndicador.PerformStep()
                         Next
+                        Me.Enabled = True
                         ' The form is cleared only after the whole range has been saved.
                         Limpar(True)
                         frmIndicador.Close()
-                        MsgBox("Medidores gravados com sucesso!", MsgBoxStyle.Information)
+                        If gravouTodos Then MsgBox("Medidores gravados com sucesso!", MsgBoxStyle.Information)
                     End If
                 End If
 

@@ -21,7 +21,7 @@ Partial Public Class frmCadastroMedidor
 
 #Region "Procedimentos"
 
-    Private Sub Salvar(pNumeroMedidor As String)
+    Private Function Salvar(pNumeroMedidor As String) As Boolean
         Dim strSQL As String = ""
 
         'VERIFICA SE O CADASTRO É INDIVIDUAL OU EM LOTE
@@ -38,7 +38,7 @@ Partial Public Class frmCadastroMedidor
             '==> INSERT
             strSQL = "INSERT INTO `" & Me.strBD_Medicao & "`.`medidor` SET "
         End If
-        strSQL = strSQL & "`id_almox` = " & txtCodigoAlmox.Text & ", "
+        strSQL = strSQL & "`id_almox` = ?, "
         strSQL = strSQL & "`numero` = '" & SetStringMySql(pNumeroMedidor, False) & "', "
         strSQL = strSQL & "`modelo` = '" & SetStringMySql(txtModelo.Text, False) & "', "
         strSQL = strSQL & "`data_aquisicao` = " & IIf(dtpDataAquisicao.Checked = True, "'" & Format(dtpDataAquisicao.Value, "yyyy-MM-dd") & "'", "NULL") & ", "
@@ -140,7 +140,7 @@ Partial Public Class frmCadastroMedidor
             SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", txtCodigoControle.Text, "O", 0, 0, "")
         End If
 
-        If Executar(strSQL, True, True, 0) Then
+        If Executar(strSQL, True, True, 0, txtCodigoAlmox.Text) Then
             If txtCodigoControle.Text = "" Then
                 txtCodigoControle.Text = GetLastInsertID("`" & Me.strBD_Medicao & "`.medidor")
                 SalvarAuditoria("`" & classPrincipal.strBD_Medicao & "`.medidor", txtCodigoControle.Text, "I", 0, 0, "")
@@ -151,11 +151,12 @@ Partial Public Class frmCadastroMedidor
                 txtCodigo.Text = txtCodigoControle.Text
             End If
             lbAlteracao.Text = "Última alteração: " & Format(Now(), "dd/MM/yyyy") & ", às " & Format(Now(), "HH:mm") & "hs"
+            Salvar = True
         Else
             MsgBox("Ocorreu um erro ao gravar o medidor!", MsgBoxStyle.Critical)
         End If
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Fills the form with the meter pIdMedidor, every field that Salvar writes, and the group of the

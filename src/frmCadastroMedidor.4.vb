@@ -287,7 +287,7 @@ Partial Public Class frmCadastroMedidor
 
         txtCodigoTipoMedidorAlmox.Select()
         ' Focus returns to the code box once the lookup finishes, whether or not a row was found.
-        txtDescricaoTipoMedidorAlmox.SelectAll()
+        txtCodigoTipoMedidorAlmox.SelectAll()
     End Sub
 
     Private Sub btLimparTipoMedidorAlmox_Click(sender As Object, e As System.EventArgs) Handles btLimparTipoMedidorAlmox.Click

@@ -162,6 +162,7 @@ Public Class frmCadastroPotencia
     Private Sub Limpar(ByVal pNovoRegistro As Boolean)
         txtCodigoControle.Clear()
         txtCodigo.Clear()
+        chkAtivo.Checked = True
         txtDescricao.Clear()
         txtPotenciaMinima.Clear()
         txtPotenciaMaxima.Clear()
@@ -171,6 +172,7 @@ Public Class frmCadastroPotencia
         Else
             cbUnidade.SelectedIndex = -1
         End If
+        lbAlteracao.Text = ""
 
         If pNovoRegistro Then
             txtPotenciaMinima.Select()

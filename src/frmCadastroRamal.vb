@@ -219,7 +219,7 @@ Public Class frmCadastroRamal
             ' The hidden txtCodigoPrincipal decides between update and insert, not the editable
             ' txtCodigo. Only Localizar and a successful insert fill it, so typing a code never
             ' turns a save into an update.
-            strSQL = IIf(txtCodigoPrincipal.Text.Length > 0, "update " & bd_medicao & ".ramal set ", "insert into `" & classPrincipal.strBD_Medicao & "`.`ramal` set ")
+            strSQL = IIf(txtCodigoPrincipal.Text.Length > 0, "update " & bd_medicao & ".ramal set ", "insert into `" & bd_medicao & "`.`ramal` set ")
             strSQL = strSQL & "fase_a=" & IIf(chkFaseA.Checked = True, 1, 0) & ","
             strSQL = strSQL & "fase_b=" & IIf(chkFaseB.Checked = True, 1, 0) & ","
             strSQL = strSQL & "fase_c=" & IIf(chkFaseC.Checked = True, 1, 0) & ","
@@ -442,9 +442,9 @@ Public Class frmCadastroRamal
         If classMySQL.Consultar(strSQL, rs, True, True) Then
             If rs.RecordCount > 0 Then
                 txtCodigoUC.Text = Format(id, "00000")
-                txtNomeUC.Text = rs.Fields("nome").Value
-                txtZLC.Text = rs.Fields("zlc").Value
-                txtEndereco.Text = rs.Fields("endereco").Value
+                txtNomeUC.Text = rs.Fields("nome").Value.ToString
+                txtZLC.Text = rs.Fields("zlc").Value.ToString
+                txtEndereco.Text = rs.Fields("endereco").Value.ToString
             End If
         End If
     End Sub

@@ -122,6 +122,7 @@ Public Class frmCadastroTipoMedidor
         Me.txtCodigoControle.Clear()
         Me.txtCodigo.Clear()
         Me.chkAtivo.Checked = True
+        Me.chk_Croqui.Checked = True
         Me.txtDescricao.Clear()
         Me.lbAlteracao.Text = ""
 

@@ -119,6 +119,7 @@ Public Class frmCadastroTipoPadraoMedicao
         txtCodigoControle.Clear()
         txtCodigo.Clear()
         chkAtivo.Checked = True
+        chk_Croqui.Checked = True
         txtDescricao.Clear()
         lbAlteracao.Text = ""
 

@@ -100,6 +100,7 @@ Public Class frmCadastroTransformador
 
     Public Sub LocalizarMatAlmox(ByVal id As Double)
         txtCodigoAlmox.Text = ""
+        txtDescrAlmox.Text = ""
 
         Dim rst As ADODB.Recordset
         Dim strSql As String = ""
@@ -455,7 +456,7 @@ Public Class frmCadastroTransformador
     End Function
 
     Private Sub Salvar()
-        Dim vControles() As Control = {txtNumSerie, cmbDistrito, cmbLocal, cmbTipoLigacao}
+        Dim vControles() As Control = {txtNumSerie, cmbDistrito, cmbLocal, cmbTipoLigacao, cmbPotencia, cmbTapPrimario, cmbTapSecundario, cmbClasseTensao}
         Dim strCampos As String = TestarCampos(vControles)
 
         If strCampos.Length > 0 Then

@@ -172,7 +172,7 @@ Public Class frmCadastroUsuarios
             sql = sql & "`nome` = '" & classPrincipal.SetStringMySql(Me.txtNomeCompleto.Text.Trim, False) & "', "
             sql = sql & "`senha` = '" & classPrincipal.Crypt(Me.txtSenha.Text) & "', "
             sql = sql & "`perfil_menu` = " & Strings.Left(Me.cbPerfilMenu.Text, 2) & ", "
-            sql = sql & "`administrador` = TRUE "
+            sql = sql & "`administrador` = `administrador` "
             sql = sql & "WHERE `id` = " & Me.txtId.Text & " "
 
             classMySQL.Executar(sql, True, True, 0)

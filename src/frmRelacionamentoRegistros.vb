@@ -26,7 +26,7 @@ Public Class frmRelacionamentoRegistros
         ' The registry reads are nested as defaults: CurrentControlSet first, then ControlSet001,
         ' then ControlSet002, otherwise "". All three reads run every time because defaults are
         ' evaluated first.
-        strTnsNames = My.Computer.Registry.LocalMachine.GetValue("\SYSTEM\CurrentControlSet\Control\Sessiona Manager\Environment\ORACKE_HOME", My.Computer.Registry.LocalMachine.GetValue("\SYSTEM\ControlSet001\Control\Sessiona Manager\Environment\ORACKE_HOME", My.Computer.Registry.LocalMachine.GetValue("\SYSTEM\ControlSet002\Control\Sessiona Manager\Environment\ORACKE_HOME", "")))
+        strTnsNames = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet002\Control\Session Manager\Environment", "ORACLE_HOME", "")))
         strPath = GetOracleDriver(True)
         Try
             '-> Símbolo ODBC (DRIVER), Nome do servidor Oracle, Usuário e Senha conexão database oracle            

@@ -1,7 +1,7 @@
 Module modLocal
 
-    Public senha_admin As String = "metilamina"
-    Public senha_nss As String = "nss" & Now.Year & "*"
+    Public senha_admin As String = Configuration.ConfigurationManager.AppSettings("SenhaAdmin")
+    Public senha_nss As String = Configuration.ConfigurationManager.AppSettings("SenhaNss")
     ''' <summary>
     ''' Part of the registry path the proxy getters read, so changing this text makes them read a
     ''' different key.

@@ -67,8 +67,8 @@ Public Class modPesquisa
     Private Shared p8_Ramal_colunasFiltro() As String = {"`id`", "`descricao_almox`", "CONVERT(IF(`ativo` = 0, 'Não', IF(`ativo` = 1, 'Sim', '-')) USING utf8)"}
 
     Private Shared p6_fornec_colunas(,) As String = {{"Código", "D"}, {"Nome", "E"}, {"Tipo", "C"}, {"CNPJ", "E"}, {"Cidade", "E"}, {"UF", "C"}}
-    Private Shared p7_fornec_colunasLista() As String = {"`id` AS `id`", "`nome`", "`tipo`", "`municipio`", "`uf`"}
-    Private Shared p8_fornec_colunasFiltro() As String = {"`id`", "`nome`", "`tipo`", "`municipio`", "`uf`"}
+    Private Shared p7_fornec_colunasLista() As String = {"`id` AS `id`", "`nome`", "`tipo`", "`cnpj`", "`municipio`", "`uf`"}
+    Private Shared p8_fornec_colunasFiltro() As String = {"`id`", "`nome`", "`tipo`", "`cnpj`", "`municipio`", "`uf`"}
 
     Private Shared p6_grandezaMedida_colunas(,) As String = {{"Código", "D"}, {"Descrição", "E"}, {"Ativo", "C"}}
     Private Shared p7_grandezaMedida_colunasLista() As String = {"`id` AS `id`", "`descricao`", "CONVERT(IF(`ativo` = 0, 'Não', IF(`ativo` = 1, 'Sim', '-')) USING utf8) AS `ativo`"}

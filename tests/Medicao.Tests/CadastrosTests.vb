@@ -103,6 +103,26 @@ Public Class CadastrosTests
     End Sub
 
     ''' <summary>
+    ''' Novo after a record saved without Croqui starts again with Croqui ticked, as the form opens.
+    ''' </summary>
+    <Theory>
+    <InlineData("Grandeza de Medida", "medicao.grandeza_medida")>
+    <InlineData("Tipo de Medidor", "medicao.tipo_medidor")>
+    <InlineData("Tipo de Padrão de Medição", "medicao.tipo_padrao_medicao")>
+    Public Sub Novo_volta_o_croqui_ao_padrao(ByVal pItem As String, ByVal pTabela As String)
+        Executar(Sub()
+                     Dim f = Abrir(Of Form)("Cadastros", pItem)
+                     Ctl(Of TextBox)(f, "txtDescricao").Text = "SEM CROQUI"
+                     Ctl(Of CheckBox)(f, "chk_Croqui").Checked = False
+                     Responder(Sub() Botao(f, "btSalvar").PerformClick())
+                     Botao(f, "btNovo").PerformClick()
+                     Ctl(Of TextBox)(f, "txtDescricao").Text = "COM CROQUI"
+                     Responder(Sub() Botao(f, "btSalvar").PerformClick())
+                     Assert.Equal("SEM CROQUI|0|COM CROQUI|1", Valor("SELECT GROUP_CONCAT(CONCAT_WS('|', `descricao`, `croqui`) ORDER BY `id` SEPARATOR '|') FROM (SELECT * FROM " & pTabela & " ORDER BY `id` DESC LIMIT 2) t"))
+                 End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A register asks for its required field before it saves.
     ''' </summary>
     <Fact>

@@ -83,6 +83,8 @@ Public Class MedidorTests
                      Escolher(Ctl(Of ComboBox)(f, "cmbDistrito"), "00001")
                      Escolher(Ctl(Of ComboBox)(f, "cmbLocal"), Format(loc, "00000"))
                      Escolher(Ctl(Of ComboBox)(f, "cmbTipoLigacao"), "Delta / Estrela")
+                     Assert.Equal({"Por favor, preencha os campos:" & vbCrLf & " - Potencia" & vbCrLf & " - TapPrimario" & vbCrLf & " - TapSecundario" & vbCrLf & " - ClasseTensao"}, Responder(Sub() Botao(f, "btSalvar").PerformClick()))
+                     Assert.Equal(0L, Valor("SELECT COUNT(*) FROM medicao.transformador WHERE numero_serie = 'NS" & n & "'"))
                      Escolher(Ctl(Of ComboBox)(f, "cmbPotencia"), Format(pot, "000"))
                      Escolher(Ctl(Of ComboBox)(f, "cmbTapPrimario"), Format(tp, "000"))
                      Escolher(Ctl(Of ComboBox)(f, "cmbTapSecundario"), Format(ts, "000"))
@@ -196,6 +198,25 @@ Public Class MedidorTests
                      Assert.Equal(0L, Valor("SELECT COUNT(*) FROM medicao.medidor WHERE id = " & id))
                      Tecla(f, Keys.Escape)
                      Assert.True(f.IsDisposed)
+                 End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A meter without a situation is saved with none; one whose Almox code is not a number is
+    ''' refused by the server, and no success is shown.
+    ''' </summary>
+    <Fact>
+    Public Sub Medidor_sem_situacao_grava_e_codigo_almox_invalido_nao()
+        Executar(Sub()
+                     Dim f = NovoMedidor("B" & n)
+                     Ctl(Of ComboBox)(f, "cbSituacao").SelectedIndex = -1
+                     Assert.Equal({"Medidor gravado com sucesso!"}, Responder(Sub() Botao(f, "btSalvar").PerformClick()))
+                     Assert.IsType(Of DBNull)(Valor("SELECT situacao FROM medicao.medidor WHERE numero = 'B" & n & "'"))
+                     f = NovoMedidor("C" & n)
+                     Ctl(Of TextBox)(f, "txtCodigoAlmox").Text = "ABC"
+                     Dim textos = Responder(Sub() Botao(f, "btSalvar").PerformClick())
+                     Assert.Equal("Ocorreu um erro ao gravar o medidor!", textos.Last())
+                     Assert.Equal(0L, Valor("SELECT COUNT(*) FROM medicao.medidor WHERE numero = 'C" & n & "'"))
                  End Sub)
     End Sub
 

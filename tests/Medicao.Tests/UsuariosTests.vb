@@ -108,6 +108,7 @@ Public Class UsuariosTests
                      Assert.Equal(1L, Valor("SELECT COUNT(*) FROM nss.usuarios WHERE `login` = 'elisa" & sufixo & "'"))
                      Assert.Equal("Elisa Nova " & sufixo, Campo("nome", "elisa" & sufixo))
                      Assert.Equal(classPrincipal.Crypt("n0va"), Campo("senha", "elisa" & sufixo))
+                     Assert.False(CBool(Campo("administrador", "elisa" & sufixo)))
                  End Sub)
     End Sub
 
