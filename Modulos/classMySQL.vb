@@ -19,7 +19,8 @@ Public Class classMySQL
     ''' <summary>
     ''' Runs a statement that returns no rows. pMostrarErro shows a failure to the user, and
     ''' pRegistrarErro writes it to the trace. pLinhasAfetadas gets the count of rows changed.
-    ''' pValores, if given, are bound in order to the statement's ? marks.
+    ''' pValores, if given, are bound in order to the statement's ? marks; that path leaves
+    ''' pLinhasAfetadas as it was.
     ''' </summary>
     Public Shared Function Executar(ByVal pSQL As String, ByVal pMostrarErro As Boolean, ByVal pRegistrarErro As Boolean, ByRef pLinhasAfetadas As Integer, ByVal ParamArray pValores() As Object) As Boolean
         Try

@@ -24,8 +24,8 @@ Public Class frmRelacionamentoRegistros
         Dim I As Integer
         strSigla = GetValorCampoTabela("sigla", "empresa", "id_empresa=" & intIdEmpresa, "nss", True)
         ' The registry reads are nested as defaults: CurrentControlSet first, then ControlSet001,
-        ' then ControlSet002, otherwise "". All three reads run every time because defaults are
-        ' evaluated first.
+        ' then ControlSet002, otherwise "" (a missing key gives Nothing, which joins as ""). All
+        ' three reads run every time because defaults are evaluated first.
         strTnsNames = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet002\Control\Session Manager\Environment", "ORACLE_HOME", "")))
         strPath = GetOracleDriver(True)
         Try
