@@ -18,7 +18,7 @@ Public Class frmCadastroIsolacao
     Private Sub btSalvar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSalvar.Click
 
         Dim sSQL As String
-        Dim lIdInserido As Integer
+        Dim lLinhasAfetadas As Integer
 
         If txtDescricao.Text = "" Then
             MsgBox("Por favor, digite a descrição da isolação!", MsgBoxStyle.Exclamation)
@@ -51,7 +51,7 @@ Public Class frmCadastroIsolacao
             sSQL = sSQL & "WHERE `id` = " & txtCodigoControle.Text & " "
         End If
 
-        If classMySQL.Executar(sSQL, True, True, lIdInserido) Then
+        If classMySQL.Executar(sSQL, True, True, lLinhasAfetadas) Then
 
             If txtCodigoControle.Text = "" Then
                 ' This runs only after an insert. Once the control is filled, the next save
@@ -76,7 +76,7 @@ Public Class frmCadastroIsolacao
     Private Sub btExcluir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExcluir.Click
 
         Dim sSQL As String
-        Dim lInt As Integer
+        Dim lLinhasAfetadas As Integer
 
         If txtCodigoControle.Text = "" Then
             Exit Sub
@@ -90,7 +90,7 @@ Public Class frmCadastroIsolacao
             sSQL = sSQL & "FROM " & bd_medicao & ".`ramal_isolacao` "
             sSQL = sSQL & "WHERE `id` = " & txtCodigoControle.Text & " "
 
-            If classMySQL.Executar(sSQL, True, True, lInt) Then
+            If classMySQL.Executar(sSQL, True, True, lLinhasAfetadas) Then
 
                 ' Clearing the hidden id after a delete makes the next save an INSERT rather than
                 ' an update of the deleted row.
@@ -187,7 +187,7 @@ Public Class frmCadastroIsolacao
 
     End Sub
 
-    Public Sub LocalizarIsolacao(ByVal pIdFormacao As Integer)
+    Public Sub LocalizarIsolacao(ByVal pIdIsolacao As Integer)
 
         Dim sSQL As String = ""
         Dim rs As New ADODB.Recordset
@@ -197,13 +197,13 @@ Public Class frmCadastroIsolacao
 
         sSQL = "SELECT `descricao`, `sigla`, `ativo`, `data_hora_usuario` "
         sSQL = sSQL & "FROM " & bd_medicao & ".`ramal_isolacao` "
-        sSQL = sSQL & "WHERE `id` = " & pIdFormacao & " "
+        sSQL = sSQL & "WHERE `id` = " & pIdIsolacao & " "
 
         If classMySQL.Consultar(sSQL, rs, True, True) Then
             ' If no row matches, the form stays cleared, and a save would insert.
             If rs.RecordCount > 0 Then
 
-                txtCodigoControle.Text = Format(pIdFormacao, "00000")
+                txtCodigoControle.Text = Format(pIdIsolacao, "00000")
                 txtCodigo.Text = txtCodigoControle.Text
                 txtDescricao.Text = rs.Fields("descricao").Value.ToString
                 txtSigla.Text = rs.Fields("sigla").Value.ToString
