@@ -31,7 +31,7 @@ Public Class frmCadastroProprietario
         End If
 
         Dim strSQL As String = ""
-        Dim id As Integer = 0
+        Dim QTDLinhasAfetadas As Integer = 0
 
         ' Definição da operação
         If txtCodigoControle.Text = "" Then
