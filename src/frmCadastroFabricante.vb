@@ -117,7 +117,7 @@ Public Class frmCadastroFabricante
     ''' <summary>
     ''' The form needs an Owner when shown, or this line fails on close.
     ''' </summary>
-    Private Sub frmCadastroTensao_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmCadastroFabricante_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Owner.BringToFront()
         Me.Dispose()
     End Sub

@@ -114,7 +114,7 @@ Public Class frmCadastroLocalInstalacao
 
     End Sub
 
-    Private Sub frmCadastroTensao_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCadastroLocalInstalacao_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         ' Owner is dereferenced here, so this form must be shown with an owner.
         Me.Owner.BringToFront()
@@ -126,7 +126,7 @@ Public Class frmCadastroLocalInstalacao
     ''' KeyPreview is on, so these shortcuts work from any control. SuppressKeyPress keeps the
     ''' letter out of the focused text box.
     ''' </summary>
-    Private Sub frmCadastroFabricante_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmCadastroLocalInstalacao_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.Control = True Then
 

@@ -54,7 +54,7 @@ Public Class frmCadastroProprietario
             strSQL = strSQL & "WHERE `id` = " & txtCodigoControle.Text & " "
         End If
 
-        If classMySQL.Executar(strSQL, True, True, id) Then
+        If classMySQL.Executar(strSQL, True, True, QTDLinhasAfetadas) Then
 
             ' Only after an insert, the new id is padded to five digits, e.g. 42 becomes "00042",
             ' so later saves update this row.
@@ -114,7 +114,7 @@ Public Class frmCadastroProprietario
         Me.Close()
     End Sub
 
-    Private Sub frmCadastroTensao_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCadastroProprietario_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Owner is used without a check, so the form must be shown with an owner.
         Me.Owner.BringToFront()
         Me.Dispose()

@@ -97,7 +97,7 @@ Public Class frmCadastroTipoFase
         Me.Close()
     End Sub
 
-    Private Sub frmCadastroTensao_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCadastroTipoFase_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Owner.BringToFront()
         Me.Dispose()
     End Sub
@@ -132,7 +132,7 @@ Public Class frmCadastroTipoFase
         End If
     End Sub
 
-    Private Sub frmCadastroTipoFases_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCadastroTipoFase_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Only the admin login sees the delete button.
         btExcluir.Visible = (classPrincipal.usuario.login = "admin")
     End Sub

@@ -78,7 +78,7 @@ Public Class frmCadastroTipoMedidor
 
 #End Region
 
-    Private Sub frmCadastroTensao_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCadastroTipoMedidor_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The form must be shown with an Owner, because Owner is used here without a check.
         Me.Owner.BringToFront()
         Me.Dispose()
@@ -112,7 +112,7 @@ Public Class frmCadastroTipoMedidor
         End If
     End Sub
 
-    Private Sub frmCadastroTensao_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmCadastroTipoMedidor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Delete is offered only to the login admin. The designer also hides the button by
         ' default.
         Me.btExcluir.Visible = (classPrincipal.usuario.login = "admin")
