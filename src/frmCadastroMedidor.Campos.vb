@@ -183,7 +183,7 @@ Partial Public Class frmCadastroMedidor
         If txtConstKwh_p.Text = "" Then txtConstKwh_p.Text = "0"
     End Sub
 
-    Private Sub btPesquisarTipoMedidor_Click(sender As Object, e As EventArgs) Handles btPesquisarTipoMedidorAlmox.Click
+    Private Sub btPesquisarTipoMedidorAlmox_Click(sender As Object, e As EventArgs) Handles btPesquisarTipoMedidorAlmox.Click
         ' This passes the database name along with the form and the name of the public lookup
         ' method below.
         PesquisarTipoMedidorAlmox(Me, "LocalizarTipoMedidorAlmox", strBD_Medicao, "")
@@ -364,7 +364,7 @@ Partial Public Class frmCadastroMedidor
         End With
     End Sub
 
-    Private Sub txtDescricao_SelectionChanged(sender As System.Object, e As System.EventArgs) Handles txtObservacoes.SelectionChanged
+    Private Sub txtObservacoes_SelectionChanged(sender As System.Object, e As System.EventArgs) Handles txtObservacoes.SelectionChanged
         On Error Resume Next
         ' The buttons are checked only when the style is exactly Bold or exactly Italic. A bold
         ' italic selection leaves both unchecked.
