@@ -46,7 +46,6 @@ Public Class frmCadastroTensao
 
         Dim sSQL As String
         Dim lngAffectedRows As Integer
-        Dim vaTemp As String()
 
         If (txtTensaoMinima.Text = "") Then
             MsgBox("Por favor, digite a tensão mínima!", vbExclamation)
@@ -111,8 +110,7 @@ Public Class frmCadastroTensao
                 txtCodigoControle.Text = Format(GetLastInsertID("tensao"), "00000")
             End If
             txtCodigo.Text = txtCodigoControle.Text
-            vaTemp = New String() {"Última alteração: ", Format(Now, "dd/MM/yyyy"), ", às ", Format(Now, "HH:mm"), "hs"}
-            lbAlteracao.Text = String.Concat(vaTemp)
+            lbAlteracao.Text = "Última alteração: " & Format(Now, "dd/MM/yyyy") & ", às " & Format(Now, "HH:mm") & "hs"
             MsgBox("Nível de tensão gravado com sucesso!", vbInformation)
         Else
             MsgBox("Ocorreu um erro ao gravar o nível de tensão!", vbExclamation)
@@ -245,7 +243,6 @@ Public Class frmCadastroTensao
 
         Dim sSQL As String = ""
         Dim rsLocalizar As New Recordset
-        Dim vaTemp As String()
 
         'Limpando formulário
         Limpar(False)
@@ -270,8 +267,7 @@ Public Class frmCadastroTensao
                 cbUnidade.SelectedIndex = cbUnidade.FindStringExact(rsLocalizar.Fields("unidade").Value.ToString())
                 chkAtivo.Checked = CType(rsLocalizar.Fields("ativo").Value, Boolean)
                 If Not (IsDBNull(rsLocalizar.Fields("data_hora_usuario").Value)) Then
-                    vaTemp = New String() {"Última alteração: ", Format(rsLocalizar.Fields("data_hora_usuario").Value, "dd/MM/yyyy"), ", às ", Format(rsLocalizar.Fields("data_hora_usuario").Value, "HH:mm"), "hs"}
-                    lbAlteracao.Text = String.Concat(vaTemp)
+                    lbAlteracao.Text = "Última alteração: " & Format(rsLocalizar.Fields("data_hora_usuario").Value, "dd/MM/yyyy") & ", às " & Format(rsLocalizar.Fields("data_hora_usuario").Value, "HH:mm") & "hs"
                 End If
 
             End If
