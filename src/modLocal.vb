@@ -54,30 +54,25 @@ Module modLocal
     End Function
 
     Public Function GetProxyStatus() As Boolean
-        Dim Proxy As Object = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyAtivo", "0")
         ' A missing value gives "0", which converts to False. A missing key gives Nothing, which
         ' also converts to False.
-        Return Proxy
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyAtivo", "0")
     End Function
 
     Public Function GetProxyHost() As String
-        Dim Proxy As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyHostname", "")
-        Return Proxy
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyHostname", "")
     End Function
 
     Public Function GetProxyPort() As String
-        Dim Proxy As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyPort", "")
-        Return Proxy
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyPort", "")
     End Function
 
     Public Function GetProxyUser() As String
-        Dim Proxy As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyUsername", "")
-        Return Proxy
+        Return My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyUsername", "")
     End Function
 
     Public Function GetProxyPass() As String
-        Dim Proxy As String = My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyPassword", "")
-        Return Modulos.classPrincipal.Crypt(Proxy)
+        Return Modulos.classPrincipal.Crypt(My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\Empresa Exemplo\" & nomeSistema & "\Proxy", "ProxyPassword", ""))
     End Function
 
     ''' <summary>
