@@ -151,7 +151,6 @@ Public Class Recordset
 End Class
 
 Public Class Parameter
-    Public Property Name As String
     Public Property Value As Object
 End Class
 
@@ -170,7 +169,7 @@ Public Class Command
     Public ReadOnly Property Parameters As New Parameters
 
     Public Function CreateParameter(ByVal pName As String, ByVal pType As DataTypeEnum, ByVal pDirection As ParameterDirectionEnum, ByVal pSize As Integer, ByVal pValue As Object) As Parameter
-        Return New Parameter With {.Name = pName, .Value = pValue}
+        Return New Parameter With {.Value = pValue}
     End Function
 
     ''' <summary>
