@@ -20,7 +20,7 @@ Public Class frmRelSaldoMedidor
 
 
     Private Sub ImprimirSintetico()
-        Dim WHERE As String = ""
+        Dim strSQL As String = ""
         Dim rs As New ADODB.Recordset
         Dim rpt As New relSaldoMedidorSintetico
 
@@ -28,9 +28,9 @@ Public Class frmRelSaldoMedidor
         Dim frmAguarde As New Apoio.UI.frmAguarde
         frmAguarde.Show(Me)
 
-        WHERE = "SELECT * FROM temp_rel_medidor "
+        strSQL = "SELECT * FROM temp_rel_medidor "
 
-        If Modulos.classMySQL.Consultar(WHERE, rs, True, True) Then
+        If Modulos.classMySQL.Consultar(strSQL, rs, True, True) Then
 
             ' An empty staging table shows a message instead of a blank report.
             If rs.RecordCount > 0 Then
@@ -72,16 +72,16 @@ Public Class frmRelSaldoMedidor
     End Function
 
     Private Sub ProcessarSintetico()
-        Dim WHERE As String = ""
+        Dim strSQL As String = ""
 
         ' This layout counts meters on units connected up to the final date. The start date is not
         ' used here, though the printed header still shows the whole period. The condition
         ' id_medidor>0 leaves out units without a meter.
-        WHERE = "SELECT regiao,tipo_fase,grupo,tensao,uc.situacao, m.id_tipo_medidor, m.descricao_tipo_medidor, COUNT(*) AS quantidade"
-        WHERE &= " FROM uc," & Modulos.classPrincipal.strBD_Medicao & ".medidor m"
-        WHERE &= " WHERE data_ligacao<='" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "' AND id_medidor>0"
-        WHERE &= " AND uc.id_medidor=m.id"
-        WHERE &= " GROUP BY grupo,m.id_tipo_medidor,uc.tipo_fase,uc.tensao,uc.situacao"
+        strSQL = "SELECT regiao,tipo_fase,grupo,tensao,uc.situacao, m.id_tipo_medidor, m.descricao_tipo_medidor, COUNT(*) AS quantidade"
+        strSQL &= " FROM uc," & Modulos.classPrincipal.strBD_Medicao & ".medidor m"
+        strSQL &= " WHERE data_ligacao<='" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "' AND id_medidor>0"
+        strSQL &= " AND uc.id_medidor=m.id"
+        strSQL &= " GROUP BY grupo,m.id_tipo_medidor,uc.tipo_fase,uc.tensao,uc.situacao"
 
         Dim rs As New ADODB.Recordset
         Dim rpt As New relSaldoMedidor
@@ -96,7 +96,7 @@ Public Class frmRelSaldoMedidor
         Me.pgb.Value = 0
         Me.pgb.Minimum = Me.pgb.Value
 
-        If Modulos.classMySQL.Consultar(WHERE, rs, True, True) Then
+        If Modulos.classMySQL.Consultar(strSQL, rs, True, True) Then
 
             If rs.RecordCount > 0 Then
 
@@ -104,19 +104,19 @@ Public Class frmRelSaldoMedidor
 
                 Do While Not rs.EOF
 
-                    WHERE = "insert into temp_rel_medidor set "
-                    WHERE &= "regiao='" & TextoSql(rs.Fields("regiao").Value) & "',"
-                    WHERE &= "grupo='" & TextoSql(rs.Fields("grupo").Value) & "',"
-                    WHERE &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor").Value & ","
-                    WHERE &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor").Value.ToString) & "',"
-                    WHERE &= "situacao='" & TextoSql(rs.Fields("situacao").Value.ToString) & "',"
-                    WHERE &= "tipo_fase='" & TextoSql(rs.Fields("tipo_fase").Value.ToString) & "',"
-                    WHERE &= "tensao='" & TextoSql(rs.Fields("tensao").Value) & "',"
-                    WHERE &= "quantidade=" & Modulos.classPrincipal.SetDoubleMySql(CDbl(rs.Fields("quantidade").Value))
+                    strSQL = "insert into temp_rel_medidor set "
+                    strSQL &= "regiao='" & TextoSql(rs.Fields("regiao").Value) & "',"
+                    strSQL &= "grupo='" & TextoSql(rs.Fields("grupo").Value) & "',"
+                    strSQL &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor").Value & ","
+                    strSQL &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor").Value.ToString) & "',"
+                    strSQL &= "situacao='" & TextoSql(rs.Fields("situacao").Value.ToString) & "',"
+                    strSQL &= "tipo_fase='" & TextoSql(rs.Fields("tipo_fase").Value.ToString) & "',"
+                    strSQL &= "tensao='" & TextoSql(rs.Fields("tensao").Value) & "',"
+                    strSQL &= "quantidade=" & Modulos.classPrincipal.SetDoubleMySql(CDbl(rs.Fields("quantidade").Value))
 
                     ' The result is not checked, so a failed insert simply leaves that group out
                     ' of the report.
-                    Modulos.classMySQL.Executar(WHERE, True, True, 0)
+                    Modulos.classMySQL.Executar(strSQL, True, True, 0)
 
                     Me.pgb.Value += 1
 
@@ -133,7 +133,7 @@ Public Class frmRelSaldoMedidor
     End Sub
 
     Private Sub ImprimirAnalitico()
-        Dim WHERE As String = ""
+        Dim strSQL As String = ""
         Dim rs As New ADODB.Recordset
         Dim rpt As New relSaldoMedidor
 
@@ -141,24 +141,24 @@ Public Class frmRelSaldoMedidor
         Dim frmAguarde As New Apoio.UI.frmAguarde
         frmAguarde.Show(Me)
 
-        WHERE = "SELECT "
-        WHERE &= "grupo, "
-        WHERE &= "id_tipo_medidor, "
-        WHERE &= "descricao_tipo_medidor, "
-        WHERE &= "situacao, "
-        WHERE &= "tipo_fase, "
-        WHERE &= "tensao, "
-        WHERE &= "id_fabricante, "
-        WHERE &= "descricao_fabricante, "
-        WHERE &= "data_referencia, "
-        WHERE &= "quantidade, "
-        WHERE &= "numero,"
-        WHERE &= "sequencia_os as sequencia_os "
-        WHERE &= "FROM temp_rel_medidor "
+        strSQL = "SELECT "
+        strSQL &= "grupo, "
+        strSQL &= "id_tipo_medidor, "
+        strSQL &= "descricao_tipo_medidor, "
+        strSQL &= "situacao, "
+        strSQL &= "tipo_fase, "
+        strSQL &= "tensao, "
+        strSQL &= "id_fabricante, "
+        strSQL &= "descricao_fabricante, "
+        strSQL &= "data_referencia, "
+        strSQL &= "quantidade, "
+        strSQL &= "numero,"
+        strSQL &= "sequencia_os as sequencia_os "
+        strSQL &= "FROM temp_rel_medidor "
 
 
 
-        If Modulos.classMySQL.Consultar(WHERE, rs, True, True) Then
+        If Modulos.classMySQL.Consultar(strSQL, rs, True, True) Then
 
             If rs.RecordCount > 0 Then
 
@@ -201,39 +201,39 @@ Public Class frmRelSaldoMedidor
     Private Sub ProcessarAnalitico()
         Dim nErro As Double
 
-        Dim WHERE As String = "SELECT"
-        WHERE &= "  data_conclusao,"
-        WHERE &= "  sequencia_os,"
-        WHERE &= "  os.id_class_comercial,"
-        WHERE &= "  os.descr_class_comercial,"
-        WHERE &= "  os.nome,"
-        WHERE &= "  os.id_medidor AS id_medidor_old,"
-        WHERE &= "  os.medidor_numero AS numero_old,"
-        WHERE &= "  (SELECT id_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_tipo_medidor_old,"
-        WHERE &= "  (SELECT descricao_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_tipo_medidor_old,"
-        WHERE &= "  (SELECT id_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_tipo_fase_old,"
-        WHERE &= "  (SELECT descricao_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_tipo_fase_old,"
-        WHERE &= "  (SELECT situacao FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS situacao_old,"
-        WHERE &= "  (SELECT id_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_fabricante_old,"
-        WHERE &= "  (SELECT descricao_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_fabricante_old,"
-        WHERE &= "  os.data_conclusao,"
-        WHERE &= "  os_conclusao.id_medidor AS id_medidor_new,"
-        WHERE &= "  os_conclusao.medidor_numero AS numero_new,"
-        WHERE &= "  (SELECT id_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_tipo_medidor_new,"
-        WHERE &= "  (SELECT descricao_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_tipo_medidor_new,"
-        WHERE &= "  (SELECT id_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_tipo_fase_new,"
-        WHERE &= "  (SELECT descricao_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_tipo_fase_new,"
-        WHERE &= "  (SELECT situacao FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS situacao_new,"
-        WHERE &= "  (SELECT id_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_fabricante_new,"
-        WHERE &= "  (SELECT descricao_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_fabricante_new"
-        WHERE &= "        FROM os,"
-        WHERE &= "          os_conclusao "
-        WHERE &= "WHERE os.data_conclusao BETWEEN '" & Format(Me.dtpDataInicial.Value, "yyyy-MM-dd") & "'"
-        WHERE &= "    AND '" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "'"
-        WHERE &= "    AND os.id_class_comercial IN('30.01','30.08','30.10','30.12.12')"
-        WHERE &= "    AND os.id = os_conclusao.id"
-        WHERE &= "    AND os.id_sub = os_conclusao.id_sub"
-        WHERE &= "    AND isnull(os.data_cancelamento)"
+        Dim strSQL As String = "SELECT"
+        strSQL &= "  data_conclusao,"
+        strSQL &= "  sequencia_os,"
+        strSQL &= "  os.id_class_comercial,"
+        strSQL &= "  os.descr_class_comercial,"
+        strSQL &= "  os.nome,"
+        strSQL &= "  os.id_medidor AS id_medidor_old,"
+        strSQL &= "  os.medidor_numero AS numero_old,"
+        strSQL &= "  (SELECT id_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_tipo_medidor_old,"
+        strSQL &= "  (SELECT descricao_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_tipo_medidor_old,"
+        strSQL &= "  (SELECT id_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_tipo_fase_old,"
+        strSQL &= "  (SELECT descricao_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_tipo_fase_old,"
+        strSQL &= "  (SELECT situacao FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS situacao_old,"
+        strSQL &= "  (SELECT id_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS id_fabricante_old,"
+        strSQL &= "  (SELECT descricao_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os.id_medidor) AS descricao_fabricante_old,"
+        strSQL &= "  os.data_conclusao,"
+        strSQL &= "  os_conclusao.id_medidor AS id_medidor_new,"
+        strSQL &= "  os_conclusao.medidor_numero AS numero_new,"
+        strSQL &= "  (SELECT id_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_tipo_medidor_new,"
+        strSQL &= "  (SELECT descricao_tipo_medidor FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_tipo_medidor_new,"
+        strSQL &= "  (SELECT id_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_tipo_fase_new,"
+        strSQL &= "  (SELECT descricao_tipo_fase FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_tipo_fase_new,"
+        strSQL &= "  (SELECT situacao FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS situacao_new,"
+        strSQL &= "  (SELECT id_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS id_fabricante_new,"
+        strSQL &= "  (SELECT descricao_fabricante FROM " & Modulos.classPrincipal.strBD_Medicao & ".medidor WHERE medidor.id=os_conclusao.id_medidor) AS descricao_fabricante_new"
+        strSQL &= "        FROM os,"
+        strSQL &= "          os_conclusao "
+        strSQL &= "WHERE os.data_conclusao BETWEEN '" & Format(Me.dtpDataInicial.Value, "yyyy-MM-dd") & "'"
+        strSQL &= "    AND '" & Format(Me.dtpDataFinal.Value, "yyyy-MM-dd") & "'"
+        strSQL &= "    AND os.id_class_comercial IN('30.01','30.08','30.10','30.12.12')"
+        strSQL &= "    AND os.id = os_conclusao.id"
+        strSQL &= "    AND os.id_sub = os_conclusao.id_sub"
+        strSQL &= "    AND isnull(os.data_cancelamento)"
         nErro = 0
 
         Dim rs As New ADODB.Recordset
@@ -244,7 +244,7 @@ Public Class frmRelSaldoMedidor
 
         Modulos.classMySQL.Executar("truncate temp_rel_medidor", True, True, 0)
 
-        If Modulos.classMySQL.Consultar(WHERE, rs, True, True) Then
+        If Modulos.classMySQL.Consultar(strSQL, rs, True, True) Then
 
             If rs.RecordCount > 0 Then
 
@@ -257,24 +257,24 @@ Public Class frmRelSaldoMedidor
                     ' installed meter produces only the -1 row.
                     If Not IsDBNull(rs.Fields("id_medidor_old").Value) Then
 
-                        WHERE = "insert into temp_rel_medidor set "
-                        WHERE &= "sequencia_os=" & rs.Fields("sequencia_os").Value & ","
-                        WHERE &= "id_medidor=" & rs.Fields("id_medidor_old").Value & ","
-                        WHERE &= "numero='" & TextoSql(rs.Fields("numero_old").Value.ToString) & "',"
-                        WHERE &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor_old").Value & ","
-                        WHERE &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor_old").Value.ToString) & "',"
-                        WHERE &= "situacao='" & TextoSql(rs.Fields("situacao_old").Value.ToString) & "',"
-                        WHERE &= "tipo_fase='" & TextoSql(Microsoft.VisualBasic.Left(rs.Fields("descricao_tipo_fase_old").Value.ToString, 1)) & "',"
+                        strSQL = "insert into temp_rel_medidor set "
+                        strSQL &= "sequencia_os=" & rs.Fields("sequencia_os").Value & ","
+                        strSQL &= "id_medidor=" & rs.Fields("id_medidor_old").Value & ","
+                        strSQL &= "numero='" & TextoSql(rs.Fields("numero_old").Value.ToString) & "',"
+                        strSQL &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor_old").Value & ","
+                        strSQL &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor_old").Value.ToString) & "',"
+                        strSQL &= "situacao='" & TextoSql(rs.Fields("situacao_old").Value.ToString) & "',"
+                        strSQL &= "tipo_fase='" & TextoSql(Microsoft.VisualBasic.Left(rs.Fields("descricao_tipo_fase_old").Value.ToString, 1)) & "',"
                         ' The column is left out when null, so the insert does not end in
                         ' "id_fabricante=,".
                         If Not IsDBNull(rs.Fields("id_fabricante_old").Value) Then
-                            WHERE &= "id_fabricante=" & rs.Fields("id_fabricante_old").Value & ","
+                            strSQL &= "id_fabricante=" & rs.Fields("id_fabricante_old").Value & ","
                         End If
-                        WHERE &= "descricao_fabricante='" & TextoSql(rs.Fields("descricao_fabricante_old").Value.ToString) & "',"
-                        WHERE &= "data_referencia='" & Format(rs.Fields("data_conclusao").Value, "yyyy-MM-dd") & "',"
-                        WHERE &= "quantidade=-1"
+                        strSQL &= "descricao_fabricante='" & TextoSql(rs.Fields("descricao_fabricante_old").Value.ToString) & "',"
+                        strSQL &= "data_referencia='" & Format(rs.Fields("data_conclusao").Value, "yyyy-MM-dd") & "',"
+                        strSQL &= "quantidade=-1"
 
-                        If Not Modulos.classMySQL.Executar(WHERE, True, True, 0) Then
+                        If Not Modulos.classMySQL.Executar(strSQL, True, True, 0) Then
                             nErro += 1
                         End If
 
@@ -282,22 +282,22 @@ Public Class frmRelSaldoMedidor
 
                     If Not IsDBNull(rs.Fields("id_medidor_new").Value) Then
 
-                        WHERE = "insert into temp_rel_medidor set "
-                        WHERE &= "sequencia_os=" & rs.Fields("sequencia_os").Value & ","
-                        WHERE &= "id_medidor=" & rs.Fields("id_medidor_new").Value & ","
-                        WHERE &= "numero='" & TextoSql(rs.Fields("numero_new").Value.ToString) & "',"
-                        WHERE &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor_new").Value & ","
-                        WHERE &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor_new").Value.ToString) & "',"
-                        WHERE &= "situacao='" & TextoSql(rs.Fields("situacao_new").Value.ToString) & "',"
-                        WHERE &= "tipo_fase='" & TextoSql(Microsoft.VisualBasic.Left(rs.Fields("descricao_tipo_fase_new").Value.ToString, 1)) & "',"
+                        strSQL = "insert into temp_rel_medidor set "
+                        strSQL &= "sequencia_os=" & rs.Fields("sequencia_os").Value & ","
+                        strSQL &= "id_medidor=" & rs.Fields("id_medidor_new").Value & ","
+                        strSQL &= "numero='" & TextoSql(rs.Fields("numero_new").Value.ToString) & "',"
+                        strSQL &= "id_tipo_medidor=" & rs.Fields("id_tipo_medidor_new").Value & ","
+                        strSQL &= "descricao_tipo_medidor='" & TextoSql(rs.Fields("descricao_tipo_medidor_new").Value.ToString) & "',"
+                        strSQL &= "situacao='" & TextoSql(rs.Fields("situacao_new").Value.ToString) & "',"
+                        strSQL &= "tipo_fase='" & TextoSql(Microsoft.VisualBasic.Left(rs.Fields("descricao_tipo_fase_new").Value.ToString, 1)) & "',"
                         If Not IsDBNull(rs.Fields("id_fabricante_new").Value) Then
-                            WHERE &= "id_fabricante=" & rs.Fields("id_fabricante_new").Value & ","
+                            strSQL &= "id_fabricante=" & rs.Fields("id_fabricante_new").Value & ","
                         End If
-                        WHERE &= "descricao_fabricante='" & TextoSql(rs.Fields("descricao_fabricante_new").Value.ToString) & "',"
-                        WHERE &= "data_referencia='" & Format(rs.Fields("data_conclusao").Value, "yyyy-MM-dd") & "',"
-                        WHERE &= "quantidade=1"
+                        strSQL &= "descricao_fabricante='" & TextoSql(rs.Fields("descricao_fabricante_new").Value.ToString) & "',"
+                        strSQL &= "data_referencia='" & Format(rs.Fields("data_conclusao").Value, "yyyy-MM-dd") & "',"
+                        strSQL &= "quantidade=1"
 
-                        If Not Modulos.classMySQL.Executar(WHERE, True, True, 0) Then
+                        If Not Modulos.classMySQL.Executar(strSQL, True, True, 0) Then
                             nErro += 1
                         End If
 
