@@ -19,7 +19,7 @@ Public Class frmRelacionamentoRegistros
 
     Private Sub CarregaDadosConexaoOracle()
         Dim strSigla As String
-        Dim strPath As String
+        Dim strDriver As String
         Dim strTnsNames As String
         Dim I As Integer
         strSigla = GetValorCampoTabela("sigla", "empresa", "id_empresa=" & intIdEmpresa, "nss", True)
@@ -27,10 +27,10 @@ Public Class frmRelacionamentoRegistros
         ' then ControlSet002, otherwise "" (a missing key gives Nothing, which joins as ""). All
         ' three reads run every time because defaults are evaluated first.
         strTnsNames = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet002\Control\Session Manager\Environment", "ORACLE_HOME", "")))
-        strPath = GetOracleDriver(True)
+        strDriver = GetOracleDriver(True)
         Try
             '-> Símbolo ODBC (DRIVER), Nome do servidor Oracle, Usuário e Senha conexão database oracle            
-            Me.txtDrive.Text = strPath
+            Me.txtDrive.Text = strDriver
             Me.txtTnsNames.Text = GetTNSNAMESORACaminho()
 
             If Me.txtTnsNames.Text = "" Then
