@@ -132,7 +132,6 @@ Public Class frmRelacionamentoRegistros
         Dim rsMySql As Recordset
         Dim strInstancia As String
         Dim strDataBase As String
-        Dim dta As New OleDb.OleDbDataAdapter()
         Dim ds_Oracle As New DataSet("Pesquisa")
         Dim ds_MySql As New DataSet("Pesquisa")
         strDataBase = ""
