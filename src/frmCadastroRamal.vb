@@ -314,7 +314,7 @@ Public Class frmCadastroRamal
     Private Sub txtCodigoUC_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoUC.KeyDown
         If e.KeyCode = Keys.Enter And txtCodigoUC.Text.Length > 0 Then
             LocalizarUC(txtCodigoUC.Text)
-        ElseIf e.KeyCode = Keys.[F3] Then
+        ElseIf e.KeyCode = Keys.F3 Then
             btPesqUC.PerformClick()
         End If
     End Sub
@@ -396,7 +396,7 @@ Public Class frmCadastroRamal
     Private Sub txtCodigoAlmox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigoAlmox.KeyDown
         If e.KeyCode = Keys.Enter And txtCodigoAlmox.Text.Length > 0 Then
             LocalizarMaterialAlmox(txtCodigoAlmox.Text)
-        ElseIf e.KeyCode = Keys.[F3] Then
+        ElseIf e.KeyCode = Keys.F3 Then
             btPesqAlmox.PerformClick()
         End If
     End Sub
@@ -456,7 +456,7 @@ Public Class frmCadastroRamal
     Private Sub txtCodigo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCodigo.KeyDown
         If e.KeyCode = Keys.Enter And txtCodigo.Text.Length > 0 Then
             Localizar(txtCodigo.Text)
-        ElseIf e.KeyCode = Keys.[F3] Then
+        ElseIf e.KeyCode = Keys.F3 Then
             btPesquisar.PerformClick()
         End If
     End Sub
