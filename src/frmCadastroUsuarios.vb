@@ -306,7 +306,7 @@ Public Class frmCadastroUsuarios
 
             While rs.EOF = False
 
-                Me.lvEmpresas.Items.Add(UCase(Mid(rs.Fields("schema_name").Value, Len(classPrincipal.strPrefixoTabelas) + 2).ToString))
+                Me.lvEmpresas.Items.Add(UCase(Mid(rs.Fields("schema_name").Value, Len(classPrincipal.strPrefixoTabelas) + 2)))
 
                 rs.MoveNext()
 
