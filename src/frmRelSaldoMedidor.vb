@@ -84,7 +84,6 @@ Public Class frmRelSaldoMedidor
         strSQL &= " GROUP BY grupo,m.id_tipo_medidor,uc.tipo_fase,uc.tensao,uc.situacao"
 
         Dim rs As New ADODB.Recordset
-        Dim rpt As New relSaldoMedidor
 
         Me.Enabled = False
         Dim frmAguarde As New Apoio.UI.frmAguarde
