@@ -4,7 +4,7 @@ Public Class frmCadastroUsuarios
 
 #Region "Variáveis Privadas"
 
-    Private tabelaConfig As String = ("nss")
+    Private bdConfig As String = "nss"
 
 #End Region
 
@@ -136,7 +136,7 @@ Public Class frmCadastroUsuarios
             rs = New ADODB.Recordset
 
             sql = "SELECT * "
-            sql = sql & "FROM `" & Me.tabelaConfig & "`.`usuarios` "
+            sql = sql & "FROM `" & Me.bdConfig & "`.`usuarios` "
             sql = sql & "WHERE `login` = '" & classPrincipal.SetStringMySql(Me.txtLogin.Text, False) & "' "
 
             classMySQL.Consultar(sql, rs, True, True)
@@ -153,7 +153,7 @@ Public Class frmCadastroUsuarios
 
             End If
 
-            sql = "INSERT INTO `" & Me.tabelaConfig & "`.`usuarios` SET "
+            sql = "INSERT INTO `" & Me.bdConfig & "`.`usuarios` SET "
             sql = sql & "`nome` = '" & classPrincipal.SetStringMySql(Me.txtNomeCompleto.Text.Trim, False) & "', "
             sql = sql & "`login` = '" & classPrincipal.SetStringMySql(Me.txtLogin.Text, False) & "', "
             sql = sql & "`senha` = '" & classPrincipal.Crypt(Me.txtSenha.Text) & "', "
@@ -162,13 +162,13 @@ Public Class frmCadastroUsuarios
 
             classMySQL.Executar(sql, True, True, 0)
 
-            Call GravarPermissoes(classPrincipal.GetLastInsertID(Me.tabelaConfig & ".`usuarios`"))
+            Call GravarPermissoes(classPrincipal.GetLastInsertID(Me.bdConfig & ".`usuarios`"))
 
             classPrincipal.GravaRastreamento("Criou o usuário `" & Me.txtLogin.Text & "`.")
 
         Else
 
-            sql = "UPDATE `" & Me.tabelaConfig & "`.`usuarios` SET "
+            sql = "UPDATE `" & Me.bdConfig & "`.`usuarios` SET "
             sql = sql & "`nome` = '" & classPrincipal.SetStringMySql(Me.txtNomeCompleto.Text.Trim, False) & "', "
             sql = sql & "`senha` = '" & classPrincipal.Crypt(Me.txtSenha.Text) & "', "
             sql = sql & "`perfil_menu` = " & Strings.Left(Me.cbPerfilMenu.Text, 2) & ", "
@@ -199,7 +199,7 @@ Public Class frmCadastroUsuarios
 
         If MsgBox("Tem certeza de que deseja excluir o usuário `" & Me.txtLogin.Text & "`?", vbQuestion + vbYesNo) = vbYes Then
 
-            sql = "DELETE FROM `" & Me.tabelaConfig & "`.`usuarios` "
+            sql = "DELETE FROM `" & Me.bdConfig & "`.`usuarios` "
             sql = sql & "WHERE `id` = " & Me.txtId.Text & " "
 
             classMySQL.Executar(sql, True, True, 0)
@@ -224,7 +224,7 @@ Public Class frmCadastroUsuarios
         rsEmpresas = New ADODB.Recordset
 
         sql = "SELECT * "
-        sql = sql & "FROM `" & Me.tabelaConfig & "`.`usuarios` "
+        sql = sql & "FROM `" & Me.bdConfig & "`.`usuarios` "
         sql = sql & "WHERE `id` = " & codigo & " "
 
         classMySQL.Consultar(sql, rs, True, True)
@@ -253,7 +253,7 @@ Public Class frmCadastroUsuarios
             Call ListarEmpresas()
 
             sql = "SELECT `empresa`, `id_permissao` "
-            sql = sql & "FROM `" & Me.tabelaConfig & "`.`usuarios_empresas` "
+            sql = sql & "FROM `" & Me.bdConfig & "`.`usuarios_empresas` "
             sql = sql & "WHERE `id_usuario` = " & rs.Fields("id").Value & " "
             sql = sql & "AND `id_sistema` = " & GetIdSistema(classPrincipal.strPrefixoTabelas & "_") & " "
             sql = sql & "ORDER BY `empresa` "
@@ -337,7 +337,7 @@ Public Class frmCadastroUsuarios
         End If
 
         sql = "DELETE "
-        sql = sql & "FROM `" & Me.tabelaConfig & "`.`usuarios_empresas` "
+        sql = sql & "FROM `" & Me.bdConfig & "`.`usuarios_empresas` "
         sql = sql & "WHERE `id_usuario` = " & id_usuario & " "
         sql = sql & "AND `id_sistema` = '" & id_sistema & "' "
 
@@ -345,7 +345,7 @@ Public Class frmCadastroUsuarios
 
         For i = 0 To Me.lvEmpresas.Items.Count - 1
 
-            sql = "INSERT INTO `" & Me.tabelaConfig & "`.`usuarios_empresas` SET "
+            sql = "INSERT INTO `" & Me.bdConfig & "`.`usuarios_empresas` SET "
             sql = sql & "`id_usuario` = " & id_usuario & ", "
             sql = sql & "`empresa` = '" & Me.lvEmpresas.Items.Item(i).Text & "', "
             sql = sql & "`id_sistema` = '" & id_sistema & "', "
@@ -444,7 +444,7 @@ Public Class frmCadastroUsuarios
         rs = New ADODB.Recordset
 
         sql = "SELECT * "
-        sql = sql & "FROM `" & Me.tabelaConfig & "`.`permissao_menu` "
+        sql = sql & "FROM `" & Me.bdConfig & "`.`permissao_menu` "
         sql = sql & "ORDER BY `id_permissao` "
 
         If classMySQL.Consultar(sql, rs, True, True) = False Then
