@@ -20,13 +20,13 @@ Public Class frmRelacionamentoRegistros
     Private Sub CarregaDadosConexaoOracle()
         Dim strSigla As String
         Dim strDriver As String
-        Dim strTnsNames As String
+        Dim strOracleHome As String
         Dim I As Integer
         strSigla = GetValorCampoTabela("sigla", "empresa", "id_empresa=" & intIdEmpresa, "nss", True)
         ' The registry reads are nested as defaults: CurrentControlSet first, then ControlSet001,
         ' then ControlSet002, otherwise "" (a missing key gives Nothing, which joins as ""). All
         ' three reads run every time because defaults are evaluated first.
-        strTnsNames = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet002\Control\Session Manager\Environment", "ORACLE_HOME", "")))
+        strOracleHome = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet001\Control\Session Manager\Environment", "ORACLE_HOME", My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SYSTEM\ControlSet002\Control\Session Manager\Environment", "ORACLE_HOME", "")))
         strDriver = GetOracleDriver(True)
         Try
             '-> Símbolo ODBC (DRIVER), Nome do servidor Oracle, Usuário e Senha conexão database oracle            
@@ -36,7 +36,7 @@ Public Class frmRelacionamentoRegistros
             If Me.txtTnsNames.Text = "" Then
                 ' This is only used when no tnsnames path was found. It appends \NETWORK\ADMIN to
                 ' the registry value read above.
-                Me.txtTnsNames.Text = strTnsNames & "\NETWORK\ADMIN"
+                Me.txtTnsNames.Text = strOracleHome & "\NETWORK\ADMIN"
             End If
 
             Me.cmbServico.DataSource = New classPrincipal().LoadTNSNames()
